@@ -1,0 +1,48 @@
+Public Class DCB_01C00300
+    Public ReadOnly Property DESC() As String
+        Get
+            Return "Ski-Doo ECM Megatech 797 w PowerTek 2 stages  RAVE MY2007"
+        End Get
+    End Property
+    ''' <summary>
+    ''' The name is uppercased before matching. A name that is not in the list yields False, the
+    ''' same as an explicit False entry.
+    ''' </summary>
+    Default Public ReadOnly Property Installed(ByVal type As String) As Boolean
+        Get
+            type = UCase(type)
+            Select Case type
+                Case "VIN NUMBER" : Return True
+                Case "ENGINE NUMBER" : Return True
+                Case "MODEL NUMBER" : Return True
+                Case "TOTAL HOURS" : Return True
+                Case "CUSTOMER NAME" : Return True
+                Case "DELIVERY DATE" : Return True
+                Case "LAST SERVICE BY" : Return True
+                Case "LAST SERVICE DATE": Return True
+                Case "HOURS SENSE SERVICE": Return True
+                Case "RESET SERVICE": Return True
+                Case "NORMAL KEY": Return True
+                ' For every name this table gives the same answer as DCB_01C00000; only DESC
+                ' differs. Its BUZZER and RELAY entries are omitted here, but they still read
+                ' False.
+                Case "THROTTLE OPENING DEG": Return True
+                Case "POWERTEK TIMING": Return True
+                Case "RPM": Return True
+                Case "TPS": Return True
+                Case "ATMOSPHERIC PRESSURE": Return False
+                Case "KNOCK SENSOR": Return False
+                Case "INTAKE TEMP": Return True
+                Case "ENGINE TEMP": Return True
+                Case "RUNNING INDICATOR": Return False
+                Case "START BUTTON": Return False
+                Case "DESS SWITCH": Return False
+                Case "RER": Return False
+                Case "NO MPEM": Return True
+                Case "POWERTEK": Return True
+                Case "NO HISTORY": Return True
+
+            End Select
+        End Get
+    End Property
+End Class

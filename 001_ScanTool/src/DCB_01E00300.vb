@@ -1,0 +1,80 @@
+''' <summary>
+''' Lists the same names as DCB_01E00200 plus "ENGINE NUMBER" and "MODEL NUMBER". "VIN NUMBER" and
+''' the service-record names still return False here.
+''' </summary>
+Public Class DCB_01E00300
+
+    ReadOnly Property DESC() As String
+        Get
+            Return "Ski-Doo ECM Evinrude 593HO E-TEC MY2008 REFLASH"
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Default property, queried as unit("RPM"). Only letter case is ignored. A Nothing or empty
+    ''' name yields False.
+    ''' </summary>
+    Default Public ReadOnly Property Installed(ByVal type As String) As Boolean
+        Get
+
+            ' The name is capitalised here, so every label below must be written in capitals.
+            type = UCase(type)
+            Select Case type
+
+
+                    'ONOFF
+                    'ONOFF
+                Case "ETEC" : Return True
+                Case "NORMAL KEY" : Return True
+                Case "HISTORY" : Return True
+                Case "MINMAX HIST" : Return True
+                ' These two ID names return True only in this E-TEC class. The other E-TEC classes
+                ' return False for them.
+                Case "ENGINE NUMBER" : Return True
+                Case "MODEL NUMBER" : Return True
+                Case "PTO SPARK" : Return True
+                Case "MAG SPARK" : Return True
+                Case "PTO INJECTOR" : Return True
+                Case "MAG INJECTOR" : Return True
+                Case "RAVE SOLENIOD" : Return True
+                Case "BATTERY RELAY" : Return True
+                Case "FUEL PUMP ENABLE" : Return True
+                Case "FUEL PUMP DISABLE" : Return True
+                Case "ACCESSORY RELAY" : Return True
+                Case "RESTART BREAK IN" : Return True
+                ' This name is shared with DCB_01E00200 only.
+                Case "WITH ELECTRIC START" : Return True
+                Case "OIL PUMP" : Return True
+                Case "BREAKIN HOURS" : Return True
+                    'MORE
+                Case "RPM" : Return True
+                Case "TPS" : Return True
+                Case "TPS VOLTAGE" : Return True
+                Case "KNOCK SENSOR" : Return True
+                Case "ATMOSPHERIC PRESSURE" : Return True
+                Case "VOLTAGE" : Return True
+                Case "PRIMARY VOLTAGE" : Return True
+                Case "INTAKE TEMP" : Return True
+                Case "ENGINE TEMP" : Return True
+                Case "EXHAUST TEMP" : Return True
+                Case "SHUTDOWN MAG FUEL INJECTOR" : Return True
+                Case "SHUTDOWN PTO FUEL INJECTOR" : Return True
+                Case "SHUTDOWN MAG FUEL INJECTOR AND SPARK" : Return True
+                Case "SHUTDOWN PTO FUEL INJECTOR AND SPARK" : Return True
+                Case "RUNNING" : Return True
+                Case "IDLING INDICATOR" : Return True
+                Case "LOW OIL" : Return True
+                Case "START BUTTON" : Return True
+                Case "DESS SWITCH" : Return True
+                Case "ENGINE STOP SWITCH" : Return True
+                Case "RER" : Return True
+                Case "NO MPEM" : Return True
+                Case "BREAKIN HOURS" : Return True
+                    'misc
+                Case Else : Return False
+
+            End Select
+        End Get
+    End Property
+
+End Class

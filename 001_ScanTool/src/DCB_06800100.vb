@@ -1,0 +1,19 @@
+Public Class DCB_06800100
+	'This is an informational class
+
+	Default Public ReadOnly Property Installed(ByVal [type] As String) As Boolean
+		Get
+			' add a legitimate description type here 
+			Select Case UCase([type])
+				' The single True key is "NOT SUPPORTED"; every feature name returns False.
+				Case "NOT SUPPORTED" : Return True
+			End Select
+			Return False
+		End Get
+	End Property
+	Public ReadOnly Property DESC() As String
+		Get
+			Return "Sportboat ECM Bosch 1503 HO MY2012"
+		End Get
+	End Property
+End Class

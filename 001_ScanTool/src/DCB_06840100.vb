@@ -1,0 +1,19 @@
+Public Class DCB_06840100
+	'This is an informational class
+
+	Default Public ReadOnly Property Installed(ByVal [type] As String) As Boolean
+		Get
+			' add a legitimate description type here 
+			Select Case UCase([type])
+				' Only "NOT SUPPORTED" returns True; every real feature query returns False here.
+				Case "NOT SUPPORTED" : Return True
+			End Select
+			Return False
+		End Get
+	End Property
+	Public ReadOnly Property DESC() As String
+		Get
+			Return "Sportboat ECM Bosch 1503 SCIC MY2012"
+		End Get
+	End Property
+End Class
