@@ -422,6 +422,8 @@ Public Class Form1
     End Sub
 
     Private Sub set_permissions(ByVal paths As Object)
+        ' Folder ACLs exist on Windows only; Mono has no access-control support elsewhere.
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Exit Sub
         Dim folder As String = CType(paths, String)
         Dim user_account As String = "Everyone"
         Dim info As New System.IO.DirectoryInfo(folder)
