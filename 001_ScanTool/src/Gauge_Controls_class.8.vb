@@ -1,6 +1,5 @@
 Imports NextUI
 Imports Telerik.ReportViewer.WinForms.TelerikReportViewer
-Imports System.ComponentModel
 Imports System.Drawing.Image
 Partial Public Class Gauge_Controls_class
 

@@ -3,20 +3,6 @@ Imports NextUI.Renderer.FrameRender
 
 Partial Public Class Gauge_Controls_class
 
-    ''' <summary>
-    ''' This only sets the numeric readout, because this reading has no needle. The value is shown
-    ''' as passed in.
-    ''' </summary>
-    Public Sub IACV_Position(ByVal val As Integer)
-        If Form1.UnitofMeasure = "Metric" Then
-            IACV_Position_square_frame2.Indicator.DisplayValue = val
-
-        Else
-            IACV_Position_square_frame2.Indicator.DisplayValue = val
-
-        End If
-    End Sub
-
     Public Sub Gauge_VTS_Position_Setup()
 
         Dim VTS_Position_sc_range_axle As NextUI.Component.HorizontalScaleBar
