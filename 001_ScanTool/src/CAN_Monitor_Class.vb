@@ -14,7 +14,7 @@ Public Class CAN_Monitor_class
 
     Dim CAN_DCB_Options As CAN_DCB_Options_class = New CAN_DCB_Options_class
     Dim CAN_DCB_Cluster_Options As CAN_Cluster_DCB_Options_class = New CAN_Cluster_DCB_Options_class
-    Dim Gauge_Controls As Gauge_Controls_class = New Gauge_Controls_class
+    Dim Gauge_Controls As Gauge_Controls_class = Form1.Gauge_Controls
     Dim CAN_Functions As CAN_Functions_class = New CAN_Functions_class
     Dim functions As Evdarel_Functions_Class = New Evdarel_Functions_Class
 
