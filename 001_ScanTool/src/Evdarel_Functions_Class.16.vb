@@ -271,31 +271,31 @@ Partial Public Class Evdarel_Functions_Class
                 If Form1.CAN_NTW_Ignition_Offset Then
                     Trace.WriteLine("Writing Ignition Offset")
                     Form1.ToolStripStatusLabel2.Text = ml_string(652, "Writing Ignition Offset")
-                    Write_Ignition_Offset()
+                    Can_Functions.Write_Ignition_Offset()
                     Form1.CAN_NTW_Ignition_Offset = False
                 End If
                 If Form1.CAN_NTW_Last_Service_By Then
                     Trace.WriteLine("Writing Last Service By")
                     Form1.ToolStripStatusLabel2.Text = "Writing Last Service By"
-                    If CAN_DCB_options.Has_Installed("ETEC") Then ETEC_Write_Last_Service_By() Else Write_Last_Service_By()
+                    If CAN_DCB_options.Has_Installed("ETEC") Then Can_Functions.ETEC_Write_Last_Service_By() Else Can_Functions.Write_Last_Service_By()
                     Form1.CAN_NTW_Last_Service_By = False
                 End If
                 If Form1.CAN_NTW_Vin Then
                     Trace.WriteLine("Writing Vin")
                     Form1.ToolStripStatusLabel2.Text = ml_string(654, "Writing Vin")
-                    If CAN_DCB_options.Has_Installed("ETEC") Then ETEC_Write_Vin() Else Write_Vin()
+                    If CAN_DCB_options.Has_Installed("ETEC") Then Can_Functions.ETEC_Write_Vin() Else Can_Functions.Write_Vin()
                     Form1.CAN_NTW_Vin = False
                 End If
                 If Form1.CAN_NTW_ECM_Options Then
                     Trace.WriteLine("Writing ECM Options")
                     Form1.ToolStripStatusLabel2.Text = ml_string(655, "Writing ECM Options")
-                    CAN_Write_ECU_options()
+                    Can_Functions.CAN_Write_ECU_options()
                     Form1.CAN_NTW_ECM_Options = False
                 End If
                 If Form1.ETEC_CAN_NTW_ECM_Options Then
                     Trace.WriteLine("Writing ETEC Options")
                     Form1.ToolStripStatusLabel2.Text = ml_string(655, "Writing ETEC Options")
-                    CAN_Write_ETEC_options()
+                    Can_Functions.CAN_Write_ETEC_options()
                     Form1.ETEC_CAN_NTW_ECM_Options = False
                 End If
                 If Form1.CAN_NTW_Engine Then
@@ -303,79 +303,79 @@ Partial Public Class Evdarel_Functions_Class
                     Form1.ToolStripStatusLabel2.Text = ml_string(656, "Writing Engine Number")
                     ' POWERTEK is checked before ETEC, so if both are installed Write_Engine2 is
                     ' used.
-                    If CAN_DCB_options.Has_Installed("POWERTEK") Then Write_Engine2() Else If CAN_DCB_options.Has_Installed("ETEC") Then ETEC_Write_Engine() Else Write_Engine()
+                    If CAN_DCB_options.Has_Installed("POWERTEK") Then Can_Functions.Write_Engine2() Else If CAN_DCB_options.Has_Installed("ETEC") Then Can_Functions.ETEC_Write_Engine() Else Can_Functions.Write_Engine()
                     Form1.CAN_NTW_Engine = False
                 End If
                 If Form1.CAN_NTW_Model_Number Then
                     Trace.WriteLine("Writing Model Number")
                     Form1.ToolStripStatusLabel2.Text = ml_string(657, "Writing Model Number")
-                    If CAN_DCB_options.Has_Installed("ETEC") Then ETEC_Write_Model_Number() Else Write_Model_Number()
+                    If CAN_DCB_options.Has_Installed("ETEC") Then Can_Functions.ETEC_Write_Model_Number() Else Can_Functions.Write_Model_Number()
                     Form1.CAN_NTW_Model_Number = False
                 End If
                 If Form1.CAN_NTW_Owner Then
                     Trace.WriteLine("Writing Owner Information")
                     Form1.ToolStripStatusLabel2.Text = ml_string(658, "Writing Owner Information")
-                    If CAN_DCB_options.Has_Installed("ETEC") Then ETEC_Write_Customer_Number() Else Write_Owner()
+                    If CAN_DCB_options.Has_Installed("ETEC") Then Can_Functions.ETEC_Write_Customer_Number() Else Can_Functions.Write_Owner()
                     Form1.CAN_NTW_Owner = False
                 End If
                 If Form1.CAN_NTW_Delivery_Date Then
                     Trace.WriteLine("Writing Delivery Date")
                     Form1.ToolStripStatusLabel2.Text = ml_string(659, "Writing Delivery Date")
-                    If CAN_DCB_options.Has_Installed("ETEC") Then ETEC_Write_Delivery_Date() Else Write_Delivery_Date()
+                    If CAN_DCB_options.Has_Installed("ETEC") Then Can_Functions.ETEC_Write_Delivery_Date() Else Can_Functions.Write_Delivery_Date()
                     Form1.CAN_NTW_Delivery_Date = False
                 End If
                 If Form1.CAN_NTW_Last_Service_Date Then
                     Trace.WriteLine("Writing Last Service Date")
                     Form1.ToolStripStatusLabel2.Text = ml_string(660, "Writing Last Service Date")
-                    If CAN_DCB_options.Has_Installed("ETEC") Then ETEC_Write_Last_Service_Date() Else Write_Last_Service_Date()
+                    If CAN_DCB_options.Has_Installed("ETEC") Then Can_Functions.ETEC_Write_Last_Service_Date() Else Can_Functions.Write_Last_Service_Date()
                     Form1.CAN_NTW_Last_Service_Date = False
                 End If
                 If Form1.CAN_NTW_Last_Service_Hours Then
                     Trace.WriteLine("Writing Last Service Hours")
                     Form1.ToolStripStatusLabel2.Text = ml_string(661, "Writing Last Service Hours")
-                    If CAN_DCB_options.Has_Installed("ETEC") Then ETEC_Write_Last_Service_Hours() Else Write_Last_Service_Hours()
+                    If CAN_DCB_options.Has_Installed("ETEC") Then Can_Functions.ETEC_Write_Last_Service_Hours() Else Can_Functions.Write_Last_Service_Hours()
                     Form1.CAN_NTW_Last_Service_Hours = False
                 End If
                 If Form1.CAN_NTW_MPEM_Last_Service_Hours Then
                     Trace.WriteLine("Writing MPEM Last Service Hours")
                     Form1.ToolStripStatusLabel2.Text = ml_string(662, "Writing MPEM Last Service Hours")
-                    Write_MPEM_Last_Service_Hours()
+                    Can_Functions.Write_MPEM_Last_Service_Hours()
                     Form1.CAN_NTW_MPEM_Last_Service_Hours = False
                 End If
                 If Form1.CAN_NTW_Keys Then
                     Trace.WriteLine("Writing Keys")
                     Form1.ToolStripStatusLabel2.Text = ml_string(663, "Writing Keys")
-                    CAN_Write_Keys()
+                    Can_Functions.CAN_Write_Keys()
                     Form1.CAN_NTW_Keys = False
                 End If
                 If Form1.CAN_NTW_MPEM_Options Then
                     Trace.WriteLine("Writing MPEM Options")
                     Form1.ToolStripStatusLabel2.Text = ml_string(664, "Writing MPEM Options")
-                    CAN_Write_MPEM_Options()
+                    Can_Functions.CAN_Write_MPEM_Options()
                     Form1.CAN_NTW_MPEM_Options = False
                 End If
                 If Form1.CAN_NTW_Cluster_Language_Setting Then
                     Trace.WriteLine("Cluster Language Setting")
                     Form1.ToolStripStatusLabel2.Text = ml_string(665, "Writing Cluster Language Setting")
-                    CAN_Write_Cluster_Language_Setting()
+                    Can_Functions.CAN_Write_Cluster_Language_Setting()
                     Form1.CAN_NTW_Cluster_Language_Setting = False
                 End If
                 If Form1.CAN_NTW_Cluster_Units_Setting Then
                     Trace.WriteLine("Writing Cluster Units Setting")
                     Form1.ToolStripStatusLabel2.Text = ml_string(666, "Writing Cluster Units Setting")
-                    CAN_Write_Cluster_Units_Setting()
+                    Can_Functions.CAN_Write_Cluster_Units_Setting()
                     Form1.CAN_NTW_Cluster_Units_Setting = False
                 End If
                 If Form1.CAN_NTW_Cluster_Compass_Pitch_Setting Then
                     Trace.WriteLine("Writing Cluster Compass Pitch Setting")
                     Form1.ToolStripStatusLabel2.Text = ml_string(667, "Writing Cluster Compass Pitch Setting")
-                    CAN_Write_Cluster_Compass_Pitch_Setting()
+                    Can_Functions.CAN_Write_Cluster_Compass_Pitch_Setting()
                     Form1.CAN_NTW_Cluster_Compass_Pitch_Setting = False
                 End If
                 If Form1.CAN_NTW_Cluster_Model_Year_Setting Then
                     Trace.WriteLine("Writing Cluster Model Year Setting")
                     Form1.ToolStripStatusLabel2.Text = ml_string(668, "Writing Cluster Model Year Setting")
-                    CAN_Write_MPEM_Cluster_Model_Year_Setting()
+                    Can_Functions.CAN_Write_MPEM_Cluster_Model_Year_Setting()
                     Form1.CAN_NTW_Cluster_Model_Year_Setting = False
                 End If
                 ' The CAN_NTC_ flags clear counters in the cluster instead of writing stored

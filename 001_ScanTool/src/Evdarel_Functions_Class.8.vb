@@ -136,7 +136,7 @@ Partial Public Class Evdarel_Functions_Class
 
             If Form1.extreme_debug Then Trace.WriteLine("Starting to show history" + TimeOfDay)
 
-            Load_CAN_Model()
+            Can_Functions.Load_CAN_Model()
 
             ' A failure in any history loader is only logged, so the rest of the display still
             ' fills. IS HISTORY is tested before ETEC, so a module with both uses

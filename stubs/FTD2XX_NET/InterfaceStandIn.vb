@@ -88,20 +88,23 @@ Namespace FTD2XX_NET
             Loop
         End Sub
 
-        ' protocol.md 5.3
+        ' protocol.md 5.3, and the commands the program's own added code chose (README)
         Private Shared Function CommandLength(ByVal op As Integer) As Integer
             Select Case op
                 Case &HF211 : Return 258
                 Case &HF417 : Return 12
                 Case &HF509, &HF512, &HF528, &HF661, &HFE20, &HFE21 : Return 3
+                Case &HF4C8, &HE06B, &HFA19, &HFB25, &HFB26, &HFB30, &HFB32 : Return 3
                 Case &HFD72, &HFE22 : Return 4
                 Case &HF805, &HF809, &HF810, &HFEEF, &HE0FF, &HE122, &HE124, &HE127 : Return 5
-                Case &HF807, &HF855, &HFEE9, &HFEEA, &HE103, &HE104 : Return 6
-                Case &HF808 : Return 7
+                Case &HF807, &HF855, &HFEE9, &HFEEA, &HE103, &HE104, &HE126 : Return 6
+                Case &HF808, &HF80A : Return 7
                 Case &HF806, &HFB60 : Return 11
                 Case &HE102 : Return 22
                 Case &HF803 : Return 23
                 Case &HF804, &HE101 : Return 37
+                Case &HF80B, &HE128 : Return 58
+                Case &HF101 : Return 66
                 Case Else : Return 2
             End Select
         End Function
