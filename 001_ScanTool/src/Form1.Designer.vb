@@ -486,6 +486,10 @@ Partial Class Form1
         Me.TextBox_MPEM_RFI_Module3 = New System.Windows.Forms.TextBox()
         Me.Cap_TextBox_Module_Compatibility_Identification = New System.Windows.Forms.Label()
         Me.TextBox_Module_Compatibility_Identification = New System.Windows.Forms.TextBox()
+        Me.Cap_TextBox_ECM_Hardware_Number = New System.Windows.Forms.Label()
+        Me.TextBox_ECM_Hardware_Number = New System.Windows.Forms.TextBox()
+        Me.Cap_TextBox_ECM_Fingerprint = New System.Windows.Forms.Label()
+        Me.TextBox_ECM_Fingerprint = New System.Windows.Forms.TextBox()
         Me.Cap_TextBox_Cluster_Diagnosis_Code_Bytes = New System.Windows.Forms.Label()
         Me.TextBox_Cluster_Diagnosis_Code_Bytes = New System.Windows.Forms.TextBox()
         Me.Cap_TextBox_Cluster_BRP_Part_Number = New System.Windows.Forms.Label()
@@ -1228,6 +1232,10 @@ Partial Class Form1
         '
         Me.ECM.Controls.Add(Me.Cap_TextBox_Module_Compatibility_Identification)
         Me.ECM.Controls.Add(Me.TextBox_Module_Compatibility_Identification)
+        Me.ECM.Controls.Add(Me.Cap_TextBox_ECM_Hardware_Number)
+        Me.ECM.Controls.Add(Me.TextBox_ECM_Hardware_Number)
+        Me.ECM.Controls.Add(Me.Cap_TextBox_ECM_Fingerprint)
+        Me.ECM.Controls.Add(Me.TextBox_ECM_Fingerprint)
         Me.ECM.Location = New System.Drawing.Point(4, 40)
         Me.ECM.Name = "ECM"
         Me.ECM.Padding = New System.Windows.Forms.Padding(3)
@@ -4883,6 +4891,40 @@ Partial Class Form1
         Me.TextBox_Module_Compatibility_Identification.Size = New System.Drawing.Size(260, 20)
         Me.TextBox_Module_Compatibility_Identification.TabIndex = 1
         '
+        'Cap_TextBox_ECM_Hardware_Number
+        '
+        Me.Cap_TextBox_ECM_Hardware_Number.AutoSize = True
+        Me.Cap_TextBox_ECM_Hardware_Number.Location = New System.Drawing.Point(24, 57)
+        Me.Cap_TextBox_ECM_Hardware_Number.Name = "Cap_TextBox_ECM_Hardware_Number"
+        Me.Cap_TextBox_ECM_Hardware_Number.Size = New System.Drawing.Size(251, 15)
+        Me.Cap_TextBox_ECM_Hardware_Number.TabIndex = 2
+        Me.Cap_TextBox_ECM_Hardware_Number.Text = "Hardware Number"
+        '
+        'TextBox_ECM_Hardware_Number
+        '
+        Me.TextBox_ECM_Hardware_Number.Location = New System.Drawing.Point(274, 54)
+        Me.TextBox_ECM_Hardware_Number.Name = "TextBox_ECM_Hardware_Number"
+        Me.TextBox_ECM_Hardware_Number.ReadOnly = True
+        Me.TextBox_ECM_Hardware_Number.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox_ECM_Hardware_Number.TabIndex = 3
+        '
+        'Cap_TextBox_ECM_Fingerprint
+        '
+        Me.Cap_TextBox_ECM_Fingerprint.AutoSize = True
+        Me.Cap_TextBox_ECM_Fingerprint.Location = New System.Drawing.Point(24, 87)
+        Me.Cap_TextBox_ECM_Fingerprint.Name = "Cap_TextBox_ECM_Fingerprint"
+        Me.Cap_TextBox_ECM_Fingerprint.Size = New System.Drawing.Size(251, 15)
+        Me.Cap_TextBox_ECM_Fingerprint.TabIndex = 4
+        Me.Cap_TextBox_ECM_Fingerprint.Text = "Code Modification Fingerprint"
+        '
+        'TextBox_ECM_Fingerprint
+        '
+        Me.TextBox_ECM_Fingerprint.Location = New System.Drawing.Point(274, 84)
+        Me.TextBox_ECM_Fingerprint.Name = "TextBox_ECM_Fingerprint"
+        Me.TextBox_ECM_Fingerprint.ReadOnly = True
+        Me.TextBox_ECM_Fingerprint.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox_ECM_Fingerprint.TabIndex = 5
+        '
         'Cap_TextBox_Cluster_Diagnosis_Code_Bytes
         '
         Me.Cap_TextBox_Cluster_Diagnosis_Code_Bytes.AutoSize = True
@@ -5738,6 +5780,10 @@ Partial Class Form1
     Friend WithEvents TextBox_MPEM_RFI_Module3 As System.Windows.Forms.TextBox
     Friend WithEvents Cap_TextBox_Module_Compatibility_Identification As System.Windows.Forms.Label
     Friend WithEvents TextBox_Module_Compatibility_Identification As System.Windows.Forms.TextBox
+    Friend WithEvents Cap_TextBox_ECM_Hardware_Number As System.Windows.Forms.Label
+    Friend WithEvents TextBox_ECM_Hardware_Number As System.Windows.Forms.TextBox
+    Friend WithEvents Cap_TextBox_ECM_Fingerprint As System.Windows.Forms.Label
+    Friend WithEvents TextBox_ECM_Fingerprint As System.Windows.Forms.TextBox
     Friend WithEvents Cap_TextBox_Cluster_Diagnosis_Code_Bytes As System.Windows.Forms.Label
     Friend WithEvents TextBox_Cluster_Diagnosis_Code_Bytes As System.Windows.Forms.TextBox
     Friend WithEvents Cap_TextBox_Cluster_BRP_Part_Number As System.Windows.Forms.Label
