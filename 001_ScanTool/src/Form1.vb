@@ -252,16 +252,11 @@ Public Class Form1
         Trace.Flush()
     End Sub
 
-    ' Load_CAN_RunHist fills Series(0) of each chart. Mono's chart library has no engine behind it
-    ' (ChartAreas.Add and Series.Add throw NotImplementedException), so there the charts stay empty.
+    ' Load_CAN_RunHist fills Series(0) of each chart.
     Private Sub Setup_Chart(ByVal chart As DataVisualization.Charting.Chart, ByVal title As String)
-        Try
-            chart.ChartAreas.Add(New DataVisualization.Charting.ChartArea("ChartArea1"))
-            chart.Series.Add(New DataVisualization.Charting.Series("Series1") With {.ChartArea = "ChartArea1", .IsValueShownAsLabel = True})
-            chart.Titles.Add(New DataVisualization.Charting.Title(title))
-        Catch ex As Exception
-            Trace.WriteLine("Chart " + chart.Name + " not available: " + ex.Message)
-        End Try
+        chart.ChartAreas.Add(New DataVisualization.Charting.ChartArea("ChartArea1"))
+        chart.Series.Add(New DataVisualization.Charting.Series("Series1") With {.ChartArea = "ChartArea1", .IsValueShownAsLabel = True})
+        chart.Titles.Add(New DataVisualization.Charting.Title(title))
     End Sub
 
 End Class
