@@ -72,10 +72,19 @@ Public Class ScanToolHost
     ''' <summary>
     ''' Starts the program in a fresh install folder as My.MyApplication does: the Startup event
     ''' (language choice), then the main form is made and shown. A form left by an earlier
-    ''' test is closed first, as if that program had ended.
+    ''' test is closed first, as if that program had ended. With a brandButton (Btn_SeaDoo_and_SkiDoo
+    ''' or Btn_Yamaha) the run starts behind the licence check.
     ''' </summary>
-    Public Shared Function StartProgram(Optional ByVal scenario As String = Nothing) As ScanTool.Form1
+    Public Shared Function StartProgram(Optional ByVal scenario As String = Nothing, Optional ByVal brandButton As String = Nothing) As ScanTool.Form1
         NewInstall(scenario)
+        FTD2XX_NET.InterfaceStandIn.ResetLicence()
+        If brandButton IsNot Nothing Then
+            ' Behind the licence check: the test's own call gives the blank interface VIN credits
+            ' and the brand approval, and the brand dialog gets this button.
+            FTD2XX_NET.InterfaceStandIn.SetLicenceRegister(&H8, 10)
+            FTD2XX_NET.InterfaceStandIn.SetLicenceRegister(&H10, 1)
+            Answer("Dialog_Select_Brand", brandButton)
+        End If
         Return OnUi(Function()
                         For Each old As ScanTool.Form1 In Application.OpenForms.OfType(Of ScanTool.Form1).ToList()
                             old.Timer_Hardware_Detection.Enabled = False

@@ -23,6 +23,14 @@ Namespace FTD2XX_NET
             Licence(register) = value
         End Sub
 
+        ' Blanks the licence memory again, as on a new interface.
+        Public Shared Sub ResetLicence()
+            For i = 0 To 255
+                Licence(i) = &HFF
+            Next
+            UsedVins.Clear()
+        End Sub
+
         ' Appends a VIN (up to 20 ASCII characters, 00-padded) to the used list read by F5 02.
         Public Shared Sub AddUsedVin(ByVal vin As String)
             Dim b(19) As Byte
