@@ -67,6 +67,9 @@ Public Class ScanToolHost
         SyncLock Messages
             Messages.Clear()
         End SyncLock
+        SyncLock answers
+            answers.Clear()
+        End SyncLock
     End Sub
 
     ''' <summary>
