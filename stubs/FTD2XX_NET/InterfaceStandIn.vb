@@ -45,6 +45,12 @@ Namespace FTD2XX_NET
             Return CType(Scen.Image.Clone(), Byte())
         End Function
 
+        ' Another vehicle behind the open interface: the scenario EVDAREL_DEVICE names now is read
+        ' again; the journal and the licence memory stay.
+        Public Shared Sub ReloadScenario()
+            Scen = Scenario.Load(ScenarioPath())
+        End Sub
+
         ' The journal of the last opened device (Nothing before the first open).
         Public Shared ReadOnly Property JournalPath As String
             Get
@@ -125,7 +131,6 @@ Namespace FTD2XX_NET
                     Case &H1 : Return {}
                     Case &H2 : Return CType(Scen.Image.Clone(), Byte())
                     Case &H11 : ImageIn = cmd.Skip(2).ToArray() : Return {}
-                    Case &H34 : Return {0}
                     Case &H12, &H4B
                         If ImageIn IsNot Nothing Then Scen.Image = ImageIn
                         ImageIn = Nothing

@@ -19,7 +19,8 @@
 '   ??                              any byte (REQUEST only), e.g. F4 17 ?? ?? 01 02 21 1E 00*4
 ' Commands are cut out of the host's byte stream by the lengths of protocol.md 5.3, so a
 ' REQUEST must have that length to match. Lines for F5 (licence memory) are not used, and
-' F2 01/02/11/12/34/4B are served from the image when the scenario has one.
+' F2 01/02/11/12/4B are served from the image when the scenario has one (F2 34, the DI MPEM's
+' answer, comes from a line).
 Namespace FTD2XX_NET
     Friend Class ScenarioEntry
         Public Request As List(Of Integer)
