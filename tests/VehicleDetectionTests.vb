@@ -63,7 +63,7 @@ Public Class VehicleDetectionTests
     Public Sub The_vehicle_tab_shows_the_MPEM_image()
         Dim form As ScanTool.Form1 = Start("dess.scenario")
         ScanToolHost.OnUi(Sub()
-                              Assert.Equal({"YDV31234L506", "ZBR1234", "JOHN SAMPLE, 12 HARBOUR ROAD", "060415", "5", "525", "18"},
+                              Assert.Equal({"YDV31234L506", "6123456", "JOHN SAMPLE, 12 HARBOUR ROAD", "060415", "5", "525", "18"},
                                            {form.MPEM_Vin.Text, form.MPEM_Engine.Text, form.MPEM_Customer.Text, form.MPEM_Purchase_Date.Text, form.MPEM_AppCode.Text, form.MPEM_TotalHours.Text, form.MPEM_TotalMin.Text})
                               Assert.Equal("25 Hours", form.TextBox_MPEM_Service_Hours.Text.Trim())
                               Assert.Equal("Last service date (YYMMDD)=080512|Serviced by=DLR001|Portside service hours=25 Hours  0 Min|Starboard service hours=5 Hours  0 Min|Rental hours=4 Hours  0 Min", Values(form.Settings))
