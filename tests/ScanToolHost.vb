@@ -95,6 +95,7 @@ Public Class ScanToolHost
                             old.Timer_Data_Proc.Enabled = False
                             old.Dispose()
                         Next
+                        ScanTool.Evdarel_Hardware_Functions.USB_Close()
                         For Each listener As TraceListener In Trace.Listeners.OfType(Of TextWriterTraceListener).ToList()
                             Trace.Listeners.Remove(listener)
                             listener.Dispose()

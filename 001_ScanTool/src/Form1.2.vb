@@ -255,33 +255,47 @@ Partial Public Class Form1
         Return m2_Ydcb.Has_Installed(optionName)
     End Function
 
-    ' The request "D0xx" named by the first option "<prefix> D0xx" the vehicle has, or "".
-    Private Function yamaha_request(ByVal prefix As String) As String
+    ' The requests "D0xx" named by the options "<prefix> D0xx" the vehicle has.
+    Private Function yamaha_requests(ByVal prefix As String) As List(Of String)
+        Dim found As New List(Of String)
         For i = 0 To 255
             Dim cmd As String = "D0" & Hex(i).PadLeft(2, "0"c)
-            If yamaha_has_options(prefix & " " & cmd) Then Return cmd
+            If yamaha_has_options(prefix & " " & cmd) Then found.Add(cmd)
         Next
-        Return ""
+        Return found
     End Function
 
-    ' Sends a Yamaha request; the reply is a count byte and that many records of size bytes,
-    ' returned as hex text.
+    ' The first of them, or "".
+    Private Function yamaha_request(ByVal prefix As String) As String
+        Return yamaha_requests(prefix).DefaultIfEmpty("").First()
+    End Function
+
+    ' Sends a Yamaha request (no request, nothing sent) and returns its n reply bytes as hex text.
+    Private Function yamaha_get(ByVal cmd As String, ByVal n As Integer) As String
+        If cmd = "" Then Return ""
+        USB_Buffer_Cleaner()
+        MPI_Send(cmd, False)
+        Return MPI_Get(n, True)
+    End Function
+
+    Private Function yamaha_value(ByVal hexText As String) As Integer
+        Return If(hexText = "", 0, Convert.ToInt32(hexText, 16))
+    End Function
+
+    ' A reply of a count byte and that many records of size bytes, returned as hex text.
     Private Function yamaha_records(ByVal cmd As String, ByVal size As Integer) As String
-        m2_Can.Packet_Req(cmd, 0)
-        Return MPI_Get(Val("&h" & MPI_Get(1, True)) * size, True)
+        Return MPI_Get(yamaha_value(yamaha_get(cmd, 1)) * size, True)
     End Function
 
     ' Engine hours by RPM band: records of lower band limit (RPM) and hours, 2 bytes each.
     Public Sub yamaha_load_history()
-        Dim cmd As String = yamaha_request("ENGINE HOURS BY RPM")
-        Dim data As String = If(cmd = "", "", yamaha_records(cmd, 4))
+        Dim data As String = yamaha_records(yamaha_request("ENGINE HOURS BY RPM"), 4)
         Dim n As Integer = Len(data) \ 8
         Dim pts = Chart_RPMProfile.Series(0).Points
         pts.Clear()
         For k = 0 To n - 1
-            Dim rpm As Integer = Val("&h" & Mid(data, k * 8 + 1, 4))
-            pts.AddY(Val("&h" & Mid(data, k * 8 + 5, 4)))
-            pts(k).AxisLabel = rpm & If(k < n - 1, "-" & (Val("&h" & Mid(data, k * 8 + 9, 4)) - 1), "+")
+            pts.AddY(yamaha_value(Mid(data, k * 8 + 5, 4)))
+            pts(k).AxisLabel = yamaha_value(Mid(data, k * 8 + 1, 4)) & If(k < n - 1, "-" & (yamaha_value(Mid(data, k * 8 + 9, 4)) - 1), "+")
         Next
     End Sub
 
@@ -289,11 +303,9 @@ Partial Public Class Form1
     Public Sub yamaha_load_faults()
         Faults_TreeView1.Nodes.Clear()
         For Each active In {True, False}
-            Dim cmd As String = yamaha_request(If(active, "READ ACTIVE FAULTS STATUS", "READ OCCURRED FAULTS STATUS"))
-            If cmd = "" Then Continue For
-            Dim data As String = yamaha_records(cmd, 1)
+            Dim data As String = yamaha_records(yamaha_request(If(active, "READ ACTIVE FAULTS STATUS", "READ OCCURRED FAULTS STATUS")), 1)
             For k = 1 To Len(data) - 1 Step 2
-                add_fault("ECU", active, CInt(Val("&h" & Mid(data, k, 2))).ToString("00"), Nothing)
+                add_fault("ECU", active, yamaha_value(Mid(data, k, 2)).ToString("00"), Nothing)
             Next
         Next
         Faults_TreeView1.ExpandAll()
