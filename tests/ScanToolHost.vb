@@ -76,9 +76,10 @@ Public Class ScanToolHost
     ''' Starts the program in a fresh install folder as My.MyApplication does: the Startup event
     ''' (language choice), then the main form is made and shown. A form left by an earlier
     ''' test is closed first, as if that program had ended. With a brandButton (Btn_SeaDoo_and_SkiDoo
-    ''' or Btn_Yamaha) the run starts behind the licence check.
+    ''' or Btn_Yamaha) the run starts behind the licence check. beforeStart runs in the new install
+    ''' folder before the program starts (to write a setting, or a test's own licence register).
     ''' </summary>
-    Public Shared Function StartProgram(Optional ByVal scenario As String = Nothing, Optional ByVal brandButton As String = Nothing) As ScanTool.Form1
+    Public Shared Function StartProgram(Optional ByVal scenario As String = Nothing, Optional ByVal brandButton As String = Nothing, Optional ByVal beforeStart As Action = Nothing) As ScanTool.Form1
         NewInstall(scenario)
         FTD2XX_NET.InterfaceStandIn.ResetLicence()
         If brandButton IsNot Nothing Then
@@ -88,6 +89,7 @@ Public Class ScanToolHost
             FTD2XX_NET.InterfaceStandIn.SetLicenceRegister(&H10, 1)
             Answer("Dialog_Select_Brand", brandButton)
         End If
+        If beforeStart IsNot Nothing Then beforeStart()
         Return OnUi(Function()
                         For Each old As ScanTool.Form1 In Application.OpenForms.OfType(Of ScanTool.Form1).ToList()
                             old.Timer_Hardware_Detection.Enabled = False

@@ -4,9 +4,8 @@ Public Class VehicleDetectionTests
 
     ' Brand Sea-Doo/Ski-Doo chosen; returns once the vehicle is shown as connected.
     Private Shared Function Start(ByVal scenario As String, Optional ByVal developer As Boolean = False) As ScanTool.Form1
-        Dim form As ScanTool.Form1 = ScanToolHost.StartProgram(scenario, "Btn_SeaDoo_and_SkiDoo")
-        ' Before the first hardware tick reads the licence.
-        If developer Then FTD2XX_NET.InterfaceStandIn.SetLicenceRegister(&H26, &H54)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartProgram(scenario, "Btn_SeaDoo_and_SkiDoo",
+            Sub() If developer Then FTD2XX_NET.InterfaceStandIn.SetLicenceRegister(&H26, &H54))
         ScanToolHost.WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Connected_Image, "the vehicle")
         Return form
     End Function
