@@ -71,6 +71,7 @@ Partial Public Class Form1
         Trace.WriteLine("Vehicle found: " & mpem_type)
         ToolStripProgressBar1.Value = 0
         If mpem_type = "250K" Or mpem_type = "500K" Then BRP_Read_CAN()
+        BRP_Read_DI_RFI()
         ' ShowTabs and Show_Indicators read the application code before BRP_Populate_Display sets it.
         m_App_Code_Bytes = Hex(MPEM(249))
         MPEM_last_read_type = mpem_type

@@ -108,7 +108,7 @@ Namespace FTD2XX_NET
                 Case &HF211 : Return 258
                 Case &HF417 : Return 12
                 Case &HF509, &HF512, &HF528, &HF661, &HFE20, &HFE21 : Return 3
-                Case &HF4C8, &HE06B, &HFA19, &HFB25, &HFB26, &HFB30, &HFB32 : Return 3
+                Case &HF4C8, &HE06B, &HFA19, &HFB25, &HFB26, &HFB30, &HFB32, &HF224 : Return 3
                 Case &HFD72, &HFE22 : Return 4
                 Case &HF805, &HF809, &HF810, &HFEEF, &HE0FF, &HE122, &HE124, &HE127 : Return 5
                 Case &HF807, &HF855, &HFEE9, &HFEEA, &HE103, &HE104, &HE126 : Return 6
