@@ -43,7 +43,8 @@ Public Class ScanToolHost
 
     ''' <summary>
     ''' The next dialog of this form type (or "MessageBox") is answered: a DialogResult closes it
-    ''' with that result, a String clicks the button of that name.
+    ''' with that result, a String clicks the button of that name, an Action(Of Form) does what the
+    ''' user does in it.
     ''' </summary>
     Public Shared Sub Answer(ByVal formType As String, ByVal response As Object)
         SyncLock answers
@@ -76,10 +77,12 @@ Public Class ScanToolHost
     ''' Starts the program in a fresh install folder as My.MyApplication does: the Startup event
     ''' (language choice), then the main form is made and shown. A form left by an earlier
     ''' test is closed first, as if that program had ended. With a brandButton (Btn_SeaDoo_and_SkiDoo
-    ''' or Btn_Yamaha) the run starts behind the licence check.
+    ''' or Btn_Yamaha) the run starts behind the licence check. prepare runs in the new install
+    ''' folder before the start.
     ''' </summary>
-    Public Shared Function StartProgram(Optional ByVal scenario As String = Nothing, Optional ByVal brandButton As String = Nothing) As ScanTool.Form1
+    Public Shared Function StartProgram(Optional ByVal scenario As String = Nothing, Optional ByVal brandButton As String = Nothing, Optional ByVal prepare As Action = Nothing) As ScanTool.Form1
         NewInstall(scenario)
+        If prepare IsNot Nothing Then prepare()
         FTD2XX_NET.InterfaceStandIn.ResetLicence()
         If brandButton IsNot Nothing Then
             ' Behind the licence check: the test's own call gives the blank interface VIN credits
@@ -95,6 +98,7 @@ Public Class ScanToolHost
                             old.Timer_Data_Proc.Enabled = False
                             old.Dispose()
                         Next
+                        ScanTool.Evdarel_Hardware_Functions.USB_Close()
                         For Each listener As TraceListener In Trace.Listeners.OfType(Of TextWriterTraceListener).ToList()
                             Trace.Listeners.Remove(listener)
                             listener.Dispose()
@@ -170,6 +174,8 @@ Public Class ScanToolHost
             ElseIf TypeOf response Is DialogResult Then
                 f.DialogResult = CType(response, DialogResult)
                 f.Close()
+            ElseIf TypeOf response Is Action(Of Form) Then
+                CType(response, Action(Of Form))(f)
             ElseIf response IsNot Nothing Then
                 CType(f.Controls.Find(CStr(response), True)(0), Button).PerformClick()
             End If

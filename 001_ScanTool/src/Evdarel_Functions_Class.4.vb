@@ -13,7 +13,7 @@ Partial Public Class Evdarel_Functions_Class
         Try
             ' Clean up any "Trace" log files that are more than 30 days old
             If (IO.Directory.Exists(".\trace")) Then
-                dirInfo = New IO.DirectoryInfo(".\Trace")
+                dirInfo = New IO.DirectoryInfo(".\trace")
 
                 For Each fileInfo In dirInfo.GetFiles
                     If (fileInfo.Extension.Equals(".txt")) Then

@@ -239,13 +239,7 @@ Public Class Form1
         functions.First_Run_Showtabs()
         functions.get_build_num_from_reg2()
         Text = AppName + " Build:" + reg_buildnum
-        If CheckBox_Config_Settings_Show_Update_Dialog.Checked Then
-            Try
-                If functions.InternetConnectionAvailable() Then functions.Check_For_New_Build()
-            Catch ex As Exception
-                Trace.WriteLine("Update check not possible: " + ex.Message)
-            End Try
-        End If
+        If CheckBox_Config_Settings_Show_Update_Dialog.Checked Then functions.Check_For_New_Build()
 
         loading = False
         Timer_Hardware_Detection.Enabled = True
