@@ -43,7 +43,8 @@ Public Class ScanToolHost
 
     ''' <summary>
     ''' The next dialog of this form type (or "MessageBox") is answered: a DialogResult closes it
-    ''' with that result, a String clicks the button of that name.
+    ''' with that result, a String clicks the button of that name, an Action(Of Form) does what the
+    ''' user does in it.
     ''' </summary>
     Public Shared Sub Answer(ByVal formType As String, ByVal response As Object)
         SyncLock answers
@@ -173,6 +174,8 @@ Public Class ScanToolHost
             ElseIf TypeOf response Is DialogResult Then
                 f.DialogResult = CType(response, DialogResult)
                 f.Close()
+            ElseIf TypeOf response Is Action(Of Form) Then
+                CType(response, Action(Of Form))(f)
             ElseIf response IsNot Nothing Then
                 CType(f.Controls.Find(CStr(response), True)(0), Button).PerformClick()
             End If
