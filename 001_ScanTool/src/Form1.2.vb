@@ -149,7 +149,6 @@ Partial Public Class Form1
 
     ' Reads the fault lists and shows them by module, active (status bits 5-6 set) and occurred.
     Public Sub Load_CAN_Faults()
-        Dim names() As String = {"", "ECU", "MPEM", "Cluster", "iBR", "iBR Mon", "iS"}
         progress_room(6)
         If m2_Dcb.Has_Installed("ETEC") Then
             m2_Can.Clear_Fault_Buffer()
@@ -158,6 +157,11 @@ Partial Public Class Form1
             faults_count = 0
             m2_Can.ECU_Refresh_Faults()
         End If
+        Show_CAN_Faults()
+    End Sub
+
+    Private Sub Show_CAN_Faults()
+        Dim names() As String = {"", "ECU", "MPEM", "Cluster", "iBR", "iBR Mon", "iS"}
         Faults_TreeView1.Nodes.Clear()
         For row = 0 To Math.Min(faults_count, 50)
             Dim unit As Integer = ECU_MPEM_Faults(row, 54)
