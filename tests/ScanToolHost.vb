@@ -90,6 +90,8 @@ Public Class ScanToolHost
             FTD2XX_NET.InterfaceStandIn.SetLicenceRegister(&H10, 1)
             Answer("Dialog_Select_Brand", brandButton)
         End If
+        ' The splash closes itself after a while; a test need not wait for it.
+        Answer("SplashScreen1", DialogResult.OK)
         If beforeStart IsNot Nothing Then beforeStart()
         Return OnUi(Function()
                         For Each old As ScanTool.Form1 In Application.OpenForms.OfType(Of ScanTool.Form1).ToList()
