@@ -76,6 +76,7 @@ Partial Public Class Form1
         m_App_Code_Bytes = Hex(MPEM(249))
         MPEM_last_read_type = mpem_type
         functions.populate_display()
+        functions.save_vin_to_log()
         For i = 0 To DataGridView1.Rows.Count - 1
             DataGridView1.Rows(i).Cells(0).Value = i + 1
             DataGridView1.Rows(i).Cells(1).Value = Hex(MPEM(i + 1)).PadLeft(2, "0"c)
