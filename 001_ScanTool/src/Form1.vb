@@ -221,6 +221,9 @@ Public Class Form1
 
         Gauge_Controls.Gauge_Setup()
         Gauge_Controls.Gauge_Back_Color()
+        ' The live monitor's polls move these gauges, which stay hidden until monitoring starts.
+        CAN_Monitor = New CAN_Monitor_class
+        CAN_Monitor.CAN_Monitor_Off()
 
         If Not functions.Check_If_Agreement_Accepted_Before() Then
             If MsgBox("This program reads and changes the data stored in vehicle modules. A wrong change can " &
