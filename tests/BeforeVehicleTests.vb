@@ -251,11 +251,10 @@ Public Class BeforeVehicleTests
     <Fact>
     Public Sub A_vehicle_read_is_added_to_VIN_csv_when_that_file_exists()
         Dim log As String = Nothing
-        Dim form As ScanTool.Form1 = ScanToolHost.StartProgram("dess.scenario", "Btn_SeaDoo_and_SkiDoo", Sub()
-                                                                                                        log = Path.Combine(ScanToolHost.Folder, "trace", "VIN.csv")
-                                                                                                        File.WriteAllText(log, "")
-                                                                                                    End Sub)
-        ScanToolHost.WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Connected_Image, "the vehicle")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("dess.scenario", beforeStart:=Sub()
+                                                                                           log = Path.Combine(ScanToolHost.Folder, "trace", "VIN.csv")
+                                                                                           File.WriteAllText(log, "")
+                                                                                       End Sub)
         Assert.StartsWith(ScanToolHost.OnUi(Function() form.MPEM_Vin.Text) & ",", File.ReadAllText(log))
     End Sub
 

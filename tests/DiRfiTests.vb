@@ -2,12 +2,6 @@
 ' from the program's start behind the licence check.
 Public Class DiRfiTests
 
-    Private Shared Function Start(ByVal scenario As String, Optional ByVal beforeStart As Action = Nothing) As ScanTool.Form1
-        Dim form As ScanTool.Form1 = ScanToolHost.StartProgram(scenario, "Btn_SeaDoo_and_SkiDoo", beforeStart)
-        ScanToolHost.WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Connected_Image, "the vehicle")
-        Return form
-    End Function
-
     ' The rows given (all when none), their cells from..to joined by ":", rows by "|".
     Private Shared Function Grid(ByVal view As DataGridView, ByVal from As Integer, ByVal [to] As Integer, ParamArray rows() As Integer) As String
         If rows.Length = 0 Then rows = Enumerable.Range(0, view.Rows.Count).ToArray()
@@ -21,7 +15,7 @@ Public Class DiRfiTests
 
     <Fact>
     Public Sub The_RFI_module_view_shows_the_ECU_information()
-        Dim form As ScanTool.Form1 = Start("rfi.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("rfi.scenario")
         ScanToolHost.OnUi(Sub() Assert.Equal({"278001642-01", "ZZN40211G899", "RFI2000V203", "MOD1-00012345", "270500123", "270500456"},
                                              {form.TextBox_MPEM_BRP_Assembly_Number.Text, form.TextBox_MPEM_BRP_Vehicle_Identification.Text, form.TextBox_MPEM_BRP_Software_Number.Text,
                                               form.TextBox_MPEM_RFI_Module1.Text, form.TextBox_MPEM_RFI_Module2.Text, form.TextBox_MPEM_RFI_Module3.Text}))
@@ -30,7 +24,7 @@ Public Class DiRfiTests
     ' A code read after another code of the same row decides it: P0219 Active, then Occurred.
     <Fact>
     Public Sub The_RFI_faults_are_Active_or_Occurred_by_their_code()
-        Dim form As ScanTool.Form1 = Start("rfi.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("rfi.scenario")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal(30, form.DataGridView_RFI_Faults.Rows.Count)
                               Assert.Equal("0 Occurred|5 Active|6 Occurred|12 Occurred|28 Active", Marked(form.DataGridView_RFI_Faults))
@@ -39,7 +33,7 @@ Public Class DiRfiTests
 
     <Fact>
     Public Sub The_RFI_history_and_the_TPS_zero()
-        Dim form As ScanTool.Form1 = Start("rfi.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("rfi.scenario")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal(60, form.DataGridView_History.Rows.Count)
                               Assert.Equal("0:1000:50:NA|1:200::NA|2:240:2.7:NA|3:40:0.4:NA|51:240:37.5:NA|56:40:6.2:NA|57:440:25:NA|58:400:18.8:NA|59:80::NA",
@@ -50,7 +44,7 @@ Public Class DiRfiTests
 
     <Fact>
     Public Sub The_DI_faults_get_their_status_from_the_module()
-        Dim form As ScanTool.Form1 = Start("di_data.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("di_data.scenario")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal("P0325", form.DI_Fault_DataGridView.Rows(32).Cells(0).Value)
                               Assert.Equal("0 Active|3 Active|24 Active|32 Active", Marked(form.DI_Fault_DataGridView))
@@ -59,7 +53,7 @@ Public Class DiRfiTests
 
     <Fact>
     Public Sub The_DI_min_max_recorder()
-        Dim form As ScanTool.Form1 = Start("di_data.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("di_data.scenario")
         ScanToolHost.OnUi(Sub() Assert.Equal("Intake PSI:14.5:17.4|Intake Temp (F):59:104|Exhaust Temp (F):140:572|Engine Temp (F):68:176|Battery Volt:12:14.3|PTO TPS:2:90|MAG TPS:3:91",
                                              Grid(form.DataGridView_MinMax, 0, 2)))
     End Sub
@@ -68,7 +62,7 @@ Public Class DiRfiTests
     ' here in metric units.
     <Fact>
     Public Sub A_type_3_DI_MPEM_has_its_own_fault_list_and_no_exhaust_min_max()
-        Dim form As ScanTool.Form1 = Start("di3_data.scenario", Sub() File.WriteAllText(Path.Combine("config", "UnitofMeasure.txt"), "Metric"))
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("di3_data.scenario", "Metric")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal("P1597|P0460|P0325|", Grid(form.DI_Fault_DataGridView, 0, 0, 29, 30, 31, 32))
                               Assert.Equal("0 Active|29 Active|31 Active|32 ", Marked(form.DI_Fault_DataGridView))

@@ -3,13 +3,6 @@
 ' hold faults, freeze frames and a recorded history, the others none.
 Public Class FaultsHistoryTests
 
-    Private Shared Function Start(ByVal scenario As String, Optional ByVal units As String = Nothing) As ScanTool.Form1
-        Dim form As ScanTool.Form1 = ScanToolHost.StartProgram(scenario, "Btn_SeaDoo_and_SkiDoo",
-            Sub() If units IsNot Nothing Then File.WriteAllText(Path.Combine("config", "UnitofMeasure.txt"), units))
-        ScanToolHost.WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Connected_Image, "the vehicle")
-        Return form
-    End Function
-
     ' "module(group(code ...)) ..."
     Private Shared Function Tree(ByVal nodes As TreeNodeCollection) As String
         Return String.Join(" ", nodes.Cast(Of TreeNode).Select(Function(n) n.Text & If(n.Nodes.Count > 0, "(" & Tree(n.Nodes) & ")", "")))
@@ -36,13 +29,13 @@ Public Class FaultsHistoryTests
     <InlineData("etec-faults.scenario", "ECU(Active(P0217) Occurred(P0122))")>
     <InlineData("can500k.scenario", "")>
     Public Sub The_faults_of_each_module_are_listed_active_and_occurred(ByVal scenario As String, ByVal faults As String)
-        Dim form As ScanTool.Form1 = Start(scenario)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
         ScanToolHost.OnUi(Sub() Assert.Equal(faults, Tree(form.Faults_TreeView1.Nodes)))
     End Sub
 
     <Fact>
     Public Sub A_selected_fault_is_described_from_its_freeze_frame_or_extended_data()
-        Dim form As ScanTool.Form1 = Start("can500k-faults.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can500k-faults.scenario")
         ScanToolHost.OnUi(Sub()
                               form.Main.SelectedTab = form.Faults
                               Assert.Equal("P0562|Active|ECU|2|22|29|1152|172.4°F|89.6°F|131°F|14.6 PSI|9.8 V|4 %|Battery voltage too low", Describe(form, "ECU\Active\P0562"))
@@ -61,7 +54,7 @@ Public Class FaultsHistoryTests
     ' occurred E-TEC fault gets none. Metric units.
     <Fact>
     Public Sub An_E_TEC_fault_in_metric_units()
-        Dim form As ScanTool.Form1 = Start("etec-faults.scenario", "Metric")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("etec-faults.scenario", "Metric")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal("P0217|Active|ECU|3|19|50|7168|100°C|35°C|120°C|100 KPA|13.8 V|92 %|High engine or high coolant temp", Describe(form, "ECU\Active\P0217"))
                               Assert.Equal("P0122|Occurred|ECU|||||||||||Throttle Positin Sensor or TAS out of range - short to ground or open circuit", Describe(form, "ECU\Occurred\P0122"))
@@ -73,7 +66,7 @@ Public Class FaultsHistoryTests
     <InlineData("can500k-faults.scenario", "F8 50,F8 51,F8 53,F8 54", "F8 52", "ECU(Active(P0562 P1B20))")>
     <InlineData("etec-faults.scenario", "F4 15", "F8 50", "ECU(Active(P0217))")>
     Public Sub Clear_faults_clears_the_detected_modules_and_reads_them_again(ByVal scenario As String, ByVal sent As String, ByVal notSent As String, ByVal faults As String)
-        Dim form As ScanTool.Form1 = Start(scenario)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
         ScanToolHost.OnUi(Sub()
                               form.Main.SelectedTab = form.Faults
                               form.Faults_TreeView1.SelectedNode = form.Faults_TreeView1.Nodes(0).Nodes(0).Nodes(0)
@@ -96,7 +89,7 @@ Public Class FaultsHistoryTests
     <InlineData("is-faults.scenario", "Metric", 20, "49.5|2730|25.35 %|81°C|110 KPA|23.4 %|11.7 %")>
     <InlineData("etec-faults.scenario", "US", 118, "59|6900|212 F|98 %|True|3")>
     Public Sub The_history_shows_the_last_60_seconds_before_an_event(ByVal scenario As String, ByVal units As String, ByVal r As Integer, ByVal values As String)
-        Dim form As ScanTool.Form1 = Start(scenario, units)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario, units)
         ScanToolHost.OnUi(Sub() Assert.Equal(values, Row(form.DataGridView_History, r)))
     End Sub
 
@@ -105,7 +98,7 @@ Public Class FaultsHistoryTests
     <InlineData("is-faults.scenario", "US", "Intake PSI|14.21|26.11,Intake Temp (F)|68|118.4,Exhaust Temp (F)|75.2|161.6,Engine Temp (F)|68|204.8,Battery Volt|12.50|14.20")>
     <InlineData("etec.scenario", "US", "Battery Volt|NA|13.76,Engine Temp (F)|NA|194,ECM Temp (F)|NA|104,RPM|NA|8192,||")>
     Public Sub The_min_max_recorder_shows_the_layout_of_the_ECM(ByVal scenario As String, ByVal units As String, ByVal rows As String)
-        Dim form As ScanTool.Form1 = Start(scenario, units)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario, units)
         ScanToolHost.OnUi(Sub() Assert.Equal(rows, String.Join(",", Enumerable.Range(0, form.DataGridView_MinMax.Rows.Count).Select(Function(r) Row(form.DataGridView_MinMax, r)))))
     End Sub
 
@@ -114,7 +107,7 @@ Public Class FaultsHistoryTests
     <InlineData("can500k-faults.scenario", "Normal=15 Learning=7 Rental=0 Limp=0", "0-1999=6 2000-3999=8 4000-6499=5 6500-7499=2 7500-8149=1 8150+=0")>
     <InlineData("etec.scenario", "", "0-1999=3840 2000-3499=7680 3500-5499=5760 5500-6499=1280 6500-7299=256 7300+=60")>
     Public Sub The_runtime_charts_show_hours_by_key_type_and_RPM_band(ByVal scenario As String, ByVal runtime As String, ByVal profile As String)
-        Dim form As ScanTool.Form1 = Start(scenario)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
         ' The chart stand-in keeps a column's value to itself.
         Dim y = GetType(DataVisualization.Charting.DataPoint).GetField("YValue", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         Dim points = Function(c As DataVisualization.Charting.Chart) String.Join(" ", c.Series(0).Points.Select(Function(p) p.AxisLabel & "=" & y.GetValue(p).ToString))

@@ -3,14 +3,6 @@
 Public Class MonitorTests
 
     ' Brand Sea-Doo/Ski-Doo chosen (config/UnitofMeasure.txt "Metric" when asked); returns once the
-    ' vehicle is shown.
-    Private Shared Function Start(ByVal scenario As String, Optional ByVal metric As Boolean = False) As ScanTool.Form1
-        Dim form As ScanTool.Form1 = ScanToolHost.StartProgram(scenario, "Btn_SeaDoo_and_SkiDoo",
-            Sub() If metric Then File.WriteAllText(Path.Combine("config", "UnitofMeasure.txt"), "Metric"))
-        ScanToolHost.WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Connected_Image, "the vehicle")
-        Return form
-    End Function
-
     ' Selects the tab and presses the monitor button named.
     Private Shared Sub Press(ByVal form As ScanTool.Form1, ByVal tab As String, ByVal button As String)
         ScanToolHost.OnUi(Sub()
@@ -41,7 +33,7 @@ Public Class MonitorTests
     ' gauges show only while it runs.
     <Fact>
     Public Sub Any_monitor_button_starts_and_stops_the_polls_of_the_tab_shown()
-        Dim form As ScanTool.Form1 = Start("can250k-monitor.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can250k-monitor.scenario")
         Dim gauges = Function() form.Monitor.Controls.OfType(Of NextUI.BaseUI.BaseUI).Count(Function(g) g.Visible)
         ScanToolHost.OnUi(Sub() form.Main.SelectedTab = form.Monitor)
         Assert.Equal(0, ScanToolHost.OnUi(gauges))
@@ -72,7 +64,7 @@ Public Class MonitorTests
     <InlineData(False, "104", "68", "122", "18.6")>
     <InlineData(True, "40", "20", "50", "128")>
     Public Sub The_gauges_show_each_poll_in_the_units_chosen(ByVal metric As Boolean, ByVal engine As String, ByVal intake As String, ByVal exhaust As String, ByVal pressure As String)
-        Dim form As ScanTool.Form1 = Start("can250k-monitor.scenario", metric)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can250k-monitor.scenario", If(metric, "Metric", Nothing))
         Press(form, "Monitor", "Button_Monitor")
         ScanToolHost.WaitUntil(Function() form.Data_RPM_Gauge = 3200, "the second poll")
         ScanToolHost.OnUi(Sub()
@@ -88,7 +80,7 @@ Public Class MonitorTests
     ' The ECM's flag bytes set the lamps its options show; the DESS status shows one state.
     <Fact>
     Public Sub The_lamps_and_the_DESS_status_follow_each_poll()
-        Dim form As ScanTool.Form1 = Start("lynx-monitor.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("lynx-monitor.scenario")
         Press(form, "Indicators", "Button_Monitor_LED")
         ScanToolHost.WaitUntil(Function() form.Monitor_DESS_Status.Text = "DESS Status = De-Activated", "the second poll")
         ScanToolHost.OnUi(Sub()
@@ -105,7 +97,7 @@ Public Class MonitorTests
     <InlineData("can250k-monitor.scenario", "CAN_ECU_Settings", "Button_TPS_Monitor", "Label_CAN_TPS=Throttle Opening: 20.16")>
     <InlineData("etec-monitor.scenario", "e_settings", "Button_TPS_Monitor_ETEC", "Label_CAN_TPS_ETEC=Throttle Opening: 56.2|Label_CAN_VLT_ETEC=Throttle Voltage: 4.06")>
     Public Sub The_throttle_readouts_follow_each_poll(ByVal scenario As String, ByVal tab As String, ByVal button As String, ByVal labels As String)
-        Dim form As ScanTool.Form1 = Start(scenario)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
         Press(form, tab, button)
         ScanToolHost.WaitUntil(Function() labels.Split("|"c).All(Function(l) form.Controls.Find(l.Split("="c)(0), True)(0).Text = l.Split("="c)(1)), "the second poll")
     End Sub
@@ -115,7 +107,7 @@ Public Class MonitorTests
     <InlineData("can500k-monitor.scenario", "Activate_iBR", "Button_Monitor_iBR", "TextBox_iBR_Position", "-45 %")>
     <InlineData("is-monitor.scenario", "Activate_iS", "Button_Monitor_iS", "TextBox_iS_Position", "75 %")>
     Public Sub The_iBR_or_iS_position_follows_each_poll(ByVal scenario As String, ByVal tab As String, ByVal button As String, ByVal box As String, ByVal position As String)
-        Dim form As ScanTool.Form1 = Start(scenario)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
         Press(form, tab, button)
         ScanToolHost.WaitUntil(Function() form.Main.TabPages(tab).Controls(box).Text = position, "the second poll")
     End Sub
@@ -127,7 +119,7 @@ Public Class MonitorTests
     <InlineData("etec-monitor.scenario", 8000, "Base_Knock_Sensor", "155")>
     <InlineData("powertek-monitor.scenario", 7680, "Base_TPS_Gauge", "100")>
     Public Sub Each_ECM_and_cluster_variant_reaches_the_gauges(ByVal scenario As String, ByVal rpm As Integer, ByVal gauge As String, ByVal value As String)
-        Dim form As ScanTool.Form1 = Start(scenario)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
         Press(form, "Monitor", "Button_Monitor")
         ScanToolHost.WaitUntil(Function() form.Data_RPM_Gauge = rpm, "the second poll")
         ScanToolHost.OnUi(Sub()
@@ -142,7 +134,7 @@ Public Class MonitorTests
     ' timer_restart.
     <Fact>
     Public Sub Polls_never_overlap_and_pause_while_the_timers_are_held()
-        Dim form As ScanTool.Form1 = Start("can250k-monitor.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can250k-monitor.scenario")
         Press(form, "Monitor", "Button_Monitor")
         ScanToolHost.WaitUntil(Function() Sent("F6 07") >= 1, "the first poll")
         Dim functions As ScanTool.Evdarel_Functions_Class = ScanToolHost.OnUi(Function() New ScanTool.Evdarel_Functions_Class)

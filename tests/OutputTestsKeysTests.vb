@@ -4,12 +4,6 @@ Imports System.Text.RegularExpressions
 ' vehicles (Form1.10.vb), from the program's start behind the licence check.
 Public Class OutputTestsKeysTests
 
-    Private Shared Function Start(ByVal scenario As String) As ScanTool.Form1
-        Dim form As ScanTool.Form1 = ScanToolHost.StartProgram(scenario, "Btn_SeaDoo_and_SkiDoo")
-        ScanToolHost.WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Connected_Image, "the vehicle")
-        Return form
-    End Function
-
     Private Shared Function Lines() As String()
         Return ScanToolHost.Journal().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
@@ -51,7 +45,7 @@ Public Class OutputTestsKeysTests
     <InlineData("blowby.scenario", "BlowByValve", "F8 18 F8 23 F8 24", 0)>
     <InlineData("rave.scenario", "RaveValve", "F8 18 F8 25 F8 26", 0)>
     Public Sub Sea_Doo_CAN_tests_send_their_requests(ByVal scenario As String, ByVal buttons As String, ByVal requests As String, ByVal boxes As Integer)
-        Dim form As ScanTool.Form1 = Start(scenario)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
         Dim shown As Integer = ScanToolHost.Messages.Count
         For i = 1 To boxes
             ScanToolHost.Answer("MessageBox", DialogResult.OK)
@@ -63,7 +57,7 @@ Public Class OutputTestsKeysTests
     ' A shut-down cylinder's button re-enables; F827 brings all cylinders back.
     <Fact>
     Public Sub Cylinder_shut_down_buttons_disable_a_coil_and_re_enable_them_all()
-        Dim form As ScanTool.Form1 = Start("can500k.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can500k.scenario")
         Assert.Equal("F8 18 F8 28 F8 18 F8 2A", Press(form, "EActivate", "Button_CAN_Disable_Coil1 Button_CAN_Disable_Coil3"))
         Dim texts = Function() ScanToolHost.OnUi(Function() String.Join("|", form.GroupBox_Activate_Disable.Controls.Cast(Of Control).Select(Function(b) b.Text)))
         Assert.Equal("Enable Coil 1|Disable Coil 2|Enable Coil 3", texts())
@@ -73,7 +67,7 @@ Public Class OutputTestsKeysTests
 
     <Fact>
     Public Sub ETEC_tests_switch_their_output_inside_a_diagnostic_session()
-        Dim form As ScanTool.Form1 = Start("etec.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("etec.scenario")
         Assert.Equal(String.Join(" ", Session("57", "02"), Session("57", "01"), Session("56", "02"), Session("56", "01"), Session("55", "01"),
                                  Session("52", "01"), Raw("04 30 43 07 00"), Raw("04 30 43 07 01"), Session("58", "01")),
                      Press(form, "EActivate", "Btn_PTO_Spark Btn_MAG_Spark Btn_PTO_Injector Btn_MAG_Injector Btn_RAVE_Soleniod Btn_Battery_Relay Btn_Fuel_Pump_Enable Btn_Fuel_Pump_Disable Btn_Accessory_Relay"))
@@ -83,7 +77,7 @@ Public Class OutputTestsKeysTests
     <InlineData("can500k.scenario", "iBR", "FE 31 FE 30 FE 33 FE 32")>
     <InlineData("is.scenario", "iS", "FE 41 FE 40 FE 43 FE 42")>
     Public Sub iBR_and_iS_move_and_lock(ByVal scenario As String, ByVal part As String, ByVal requests As String)
-        Dim form As ScanTool.Form1 = Start(scenario)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
         Dim b As String = "Button_" & part & "_"
         Assert.Equal(requests, Press(form, "Activate_" & part, b & "Up " & b & "Down " & b & "Lock " & b & "Unlock"))
     End Sub
@@ -103,12 +97,12 @@ Public Class OutputTestsKeysTests
     <InlineData("can250k.scenario", "Key 1 Normal 4E218A03B711|Key 2 Rental 4E218A03B712; Add Normal Key Add Learning Key Add Rental Key")>
     <InlineData("etec.scenario", "Key 1 Normal 5C7D0E91A204; Add Normal Key")>
     Public Sub The_keys_tab_lists_the_keys_and_offers_the_types_the_options_allow(ByVal scenario As String, ByVal shown As String)
-        Assert.Equal(shown, Keys(Start(scenario)))
+        Assert.Equal(shown, Keys(ScanToolHost.StartVehicle(scenario)))
     End Sub
 
     <Fact>
     Public Sub Each_key_type_is_added_from_the_post_and_written_to_the_ECM()
-        Dim form As ScanTool.Form1 = Start("keys500k.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("keys500k.scenario")
         Assert.Equal("F4 C9 F4 C9 F4 C9", Press(form, "Keys", "Button_Add_Normal_Key Button_Add_Learning_Key Button_Add_Rental_Key"))
         Assert.Equal("Key 1 Learning 601F33C1094A|Key 2 Normal 710A0152C4E8|Key 3 Learning 710A0252C4E9|Key 4 Rental 710A0352C4EA; Add Normal Key Add Learning Key Add Rental Key", Keys(form))
         ' As File > Write to Vehicle does.
@@ -122,7 +116,7 @@ Public Class OutputTestsKeysTests
 
     <Fact>
     Public Sub A_DESS_key_from_the_post_goes_into_the_image_the_MPEM_is_written_with()
-        Dim form As ScanTool.Form1 = Start("dess_post.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("dess_post.scenario")
         Assert.Equal("F2 03", Press(form, "Keys", "Button_Add_Normal_Key"))
         Assert.Equal("Key 1 Normal A1B2C3D4E5F6|Key 2 Rental 112233445566|Key 3 Normal 3C779012AB05; Add Normal Key", Keys(form))
         ScanToolHost.OnUi(Sub() Call New ScanTool.Evdarel_Functions_Class().write_data())
@@ -135,7 +129,7 @@ Public Class OutputTestsKeysTests
     <InlineData("keys_full.scenario", "", "The key table is full: no more keys can be added.")>
     <InlineData("dess.scenario", "F2 03", "No key was read on the post.")>
     Public Sub A_full_key_table_or_an_empty_post_adds_no_key(ByVal scenario As String, ByVal requests As String, ByVal message As String)
-        Dim form As ScanTool.Form1 = Start(scenario)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
         Dim before As String = Keys(form), shown As Integer = ScanToolHost.Messages.Count
         Assert.Equal(requests, Press(form, "Keys", "Button_Add_Normal_Key"))
         Assert.Equal({message}, ScanToolHost.Messages.Skip(shown))

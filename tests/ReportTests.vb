@@ -5,14 +5,13 @@ Public Class ReportTests
     <Fact>
     Public Sub The_report_holds_the_address_logo_vehicle_faults_charts_and_history()
         Dim logo As String = Nothing
-        Dim form As ScanTool.Form1 = ScanToolHost.StartProgram("report.scenario", "Btn_SeaDoo_and_SkiDoo",
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("report.scenario", beforeStart:=
             Sub()
                 logo = Path.Combine(ScanToolHost.Folder, "logo.png")
                 Using bmp As New Drawing.Bitmap(8, 4) : bmp.Save(logo) : End Using
                 File.WriteAllText(Path.Combine("config", "ReportLogo.txt"), logo)
                 File.WriteAllText(Path.Combine("config", "ReportInfo.txt"), "Harbour Marine" & vbCrLf & "1 Dock Road")
             End Sub)
-        ScanToolHost.WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Connected_Image, "the vehicle")
         ScanToolHost.OnUi(Sub()
                               Dim report As New ScanTool.Report1
                               form.Fill_Report(report)

@@ -115,6 +115,20 @@ Public Class ScanToolHost
                     End Function)
     End Function
 
+    ''' <summary>
+    ''' Starts the program behind the licence check with the Sea-Doo/Ski-Doo brand on a vehicle
+    ''' scenario, in the units given ("Metric"; US otherwise), and waits until the vehicle is shown.
+    ''' </summary>
+    Public Shared Function StartVehicle(ByVal scenario As String, Optional ByVal units As String = Nothing, Optional ByVal beforeStart As Action = Nothing) As ScanTool.Form1
+        Dim form As ScanTool.Form1 = StartProgram(scenario, "Btn_SeaDoo_and_SkiDoo",
+            Sub()
+                If units IsNot Nothing Then File.WriteAllText(Path.Combine("config", "UnitofMeasure.txt"), units)
+                If beforeStart IsNot Nothing Then beforeStart()
+            End Sub)
+        WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Connected_Image, "the vehicle")
+        Return form
+    End Function
+
     Private Shared Sub CallHidden(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object)
         target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
     End Sub

@@ -2,14 +2,6 @@
 ' the program's start behind the licence check on the vehicle scenarios of tests/scenarios.
 Public Class VehicleDetectionTests
 
-    ' Brand Sea-Doo/Ski-Doo chosen; returns once the vehicle is shown as connected.
-    Private Shared Function Start(ByVal scenario As String, Optional ByVal developer As Boolean = False) As ScanTool.Form1
-        Dim form As ScanTool.Form1 = ScanToolHost.StartProgram(scenario, "Btn_SeaDoo_and_SkiDoo",
-            Sub() If developer Then FTD2XX_NET.InterfaceStandIn.SetLicenceRegister(&H26, &H54))
-        ScanToolHost.WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Connected_Image, "the vehicle")
-        Return form
-    End Function
-
     Private Shared Function Tabs(ByVal form As ScanTool.Form1) As String
         Return String.Join(" ", form.Main.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
     End Function
@@ -33,7 +25,7 @@ Public Class VehicleDetectionTests
     <InlineData("powertek.scenario", "250K", "01C00000", "", "ECU", "FF")>
     <InlineData("is.scenario", "500K", "00800000", "00F20000", "ECU Cluster iS", "FF")>
     Public Sub Each_vehicle_kind_is_detected_by_its_modules_and_code_bytes(ByVal scenario As String, ByVal type As String, ByVal ecm As String, ByVal cluster As String, ByVal modules As String, ByVal appCode As String)
-        Dim form As ScanTool.Form1 = Start(scenario)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
         ScanToolHost.OnUi(Sub()
                               Assert.Equal(type, form.mpem_type)
                               Assert.Equal(type, form.MPEM_last_read_type)
@@ -54,13 +46,13 @@ Public Class VehicleDetectionTests
     <InlineData("etec.scenario", "VinUsed Vehicle Keys e_settings Faults EActivate Monitor History5 History3 ECM Cluster Config Report_Config")>
     <InlineData("is.scenario", "VinUsed Vehicle Keys CAN_ECU_Settings Faults EActivate Activate_iS Monitor History History2 History5 History3 ECM MPEMInfo Cluster Config Report_Config")>
     Public Sub The_tabs_are_those_the_option_tables_allow(ByVal scenario As String, ByVal tabs As String)
-        Dim form As ScanTool.Form1 = Start(scenario)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
         ScanToolHost.OnUi(Sub() Assert.Equal(tabs, VehicleDetectionTests.Tabs(form)))
     End Sub
 
     <Fact>
     Public Sub The_vehicle_tab_shows_the_MPEM_image()
-        Dim form As ScanTool.Form1 = Start("dess.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("dess.scenario")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal({"YDV31234L506", "6123456", "JOHN SAMPLE, 12 HARBOUR ROAD", "060415", "5", "525", "18"},
                                            {form.MPEM_Vin.Text, form.MPEM_Engine.Text, form.MPEM_Customer.Text, form.MPEM_Purchase_Date.Text, form.MPEM_AppCode.Text, form.MPEM_TotalHours.Text, form.MPEM_TotalMin.Text})
@@ -71,7 +63,7 @@ Public Class VehicleDetectionTests
 
     <Fact>
     Public Sub The_vehicle_tab_shows_the_ECM_and_cluster_reads()
-        Dim form As ScanTool.Form1 = Start("etec.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("etec.scenario")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal({"2BPSCE9A2AV000123", "5384127", "NORTH TRAIL LODGE", "200911", "BX9A", "MXZ Renegade 600 HO E-TEC", "FF", "20", "0"},
                                            {form.MPEM_Vin.Text, form.MPEM_Engine.Text, form.MPEM_Customer.Text, form.MPEM_Purchase_Date.Text, form.MPEM_Model.Text, form.MPEM_Model_Description.Text, form.MPEM_AppCode.Text, form.MPEM_TotalHours.Text, form.MPEM_TotalMin.Text})
@@ -81,7 +73,7 @@ Public Class VehicleDetectionTests
 
     <Fact>
     Public Sub The_ECM_tab_shows_identification_and_variant_bytes()
-        Dim form As ScanTool.Form1 = Start("can500k.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can500k.scenario")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal({"420666155", "5B02E4196D", "09/01/22 C0205"}, {form.TextBox_ECM_Hardware_Number.Text, form.TextBox_Module_Compatibility_Identification.Text, form.TextBox_ECM_Fingerprint.Text})
                               form.Main.SelectedTab = form.CAN_ECU_Settings
@@ -93,7 +85,7 @@ Public Class VehicleDetectionTests
 
     <Fact>
     Public Sub The_ECM_tab_of_an_ETEC_engine_shows_its_variant_bits()
-        Dim form As ScanTool.Form1 = Start("etec.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("etec.scenario")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal({"512060481", "710C3E02A9", "09/08/30 E1004"}, {form.TextBox_ECM_Hardware_Number.Text, form.TextBox_Module_Compatibility_Identification.Text, form.TextBox_ECM_Fingerprint.Text})
                               Assert.Equal({0, 0, 0, &HA}, form.ETEC_Variant_Bits)
@@ -106,7 +98,7 @@ Public Class VehicleDetectionTests
 
     <Fact>
     Public Sub The_cluster_tab_shows_identification_hours_and_settings()
-        Dim form As ScanTool.Form1 = Start("can250k.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can250k.scenario")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal({"00F00400", "278002103", "A2C530814", "080516000123", "278002103-01.02", "SW2.01.07", "08/04/21 B0017", "20080516", "3A9105C720"},
                                            {form.TextBox_Cluster_Diagnosis_Code_Bytes.Text, form.TextBox_Cluster_BRP_Part_Number.Text, form.TextBox_Cluster_Supplier_Part_Number.Text,
@@ -122,7 +114,7 @@ Public Class VehicleDetectionTests
 
     <Fact>
     Public Sub The_MPEM_information_and_the_lamps_the_vehicle_has()
-        Dim form As ScanTool.Form1 = Start("can250k.scenario")
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can250k.scenario")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal({"180 Hours", "25 Hours", "2780012345", "03", "K0417"},
                                            {form.TextBox_MPEM_Hours.Text.Trim(), form.TextBox_MPEM_Service_Hours.Text.Trim(), form.TextBox_MPEM_BRP_Software_Number.Text, form.TextBox_MPEM_Diagnosis_Version.Text, form.TextBox_MPEM_Control_Number.Text})
@@ -136,7 +128,7 @@ Public Class VehicleDetectionTests
 
     <Fact>
     Public Sub The_developer_level_sees_the_MPEM_image_bytes()
-        Dim form As ScanTool.Form1 = Start("dess.scenario", developer:=True)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("dess.scenario", beforeStart:=Sub() FTD2XX_NET.InterfaceStandIn.SetLicenceRegister(&H26, &H54))
         ScanToolHost.OnUi(Sub()
                               Assert.Contains(form.Developer, form.Main.TabPages.Cast(Of TabPage))
                               Dim rows = form.DataGridView1.Rows
