@@ -86,8 +86,8 @@ Public Class VehicleDetectionTests
                               Assert.Equal({"420666155", "5B02E4196D", "09/01/22 C0205"}, {form.TextBox_ECM_Hardware_Number.Text, form.TextBox_Module_Compatibility_Identification.Text, form.TextBox_ECM_Fingerprint.Text})
                               form.Main.SelectedTab = form.CAN_ECU_Settings
                               Assert.True(form.GroupBox_ECM_Options.Visible)
-                              Assert.Equal("Variant byte 1 (bits 7..0)=00010001|Variant byte 2 (bits 7..0)=00000010|Variant byte 3 (bits 7..0)=01000000|Variant byte 4 (bits 7..0)=00000000|Variant byte 5 (bits 7..0)=00001000",
-                                           Values(form.GroupBox_ECM_Options))
+                              ' A check box per bit, "byte.bit", bits 7..0 of variant bytes 1..5.
+                              Assert.Equal("1.4 1.0 2.1 3.6 5.3", String.Join(" ", form.GroupBox_ECM_Options.Controls.OfType(Of CheckBox).Where(Function(c) c.Checked).Select(Function(c) c.Text)))
                           End Sub)
     End Sub
 
@@ -126,7 +126,7 @@ Public Class VehicleDetectionTests
         ScanToolHost.OnUi(Sub()
                               Assert.Equal({"180 Hours", "25 Hours", "2780012345", "03", "K0417"},
                                            {form.TextBox_MPEM_Hours.Text.Trim(), form.TextBox_MPEM_Service_Hours.Text.Trim(), form.TextBox_MPEM_BRP_Software_Number.Text, form.TextBox_MPEM_Diagnosis_Version.Text, form.TextBox_MPEM_Control_Number.Text})
-                              Assert.Equal("Speed=Yes|Lake temperature=Yes|Compass=No|Exterior temperature=No|VTS=Yes|Bilge pump=No|Depth sounder=No|Spare output=No", Values(form.MPEMInfo))
+                              Assert.Equal("Speed|Lake temperature|VTS", String.Join("|", form.MPEMInfo.Controls.OfType(Of CheckBox).Where(Function(c) c.Checked).Select(Function(c) c.Text)))
                               form.Main.SelectedTab = form.Indicators
                               ' Application code FF with an MPEM: its button lamps; the ECM's follow DCB_00200600.
                               Assert.Equal({True, False}, {form.Led_MPEM_Mode_Button.Visible, form.LED_MPEM_Stalled.Visible})

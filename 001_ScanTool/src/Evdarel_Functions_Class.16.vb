@@ -124,8 +124,9 @@ Partial Public Class Evdarel_Functions_Class
                         Form1.MPEM_Verify(i) = Val("&h" & MPI_Get(1, True))
                     Next
                     Form1.mpem_ecu_read = False
-                    ' The status text reports the outcome of the comparison, and populate_display
-                    ' runs in either case.
+                    ' populate_display runs in either case, before the status text reports the
+                    ' outcome of the comparison.
+                    populate_display()
                     If mpem_compare() Then
                         Trace.WriteLine("Write Complete")
                         Trace.Flush()
@@ -137,7 +138,6 @@ Partial Public Class Evdarel_Functions_Class
                         Form1.ToolStripStatusLabel2.Text = ml_string(650, "Write Failed - Try Again - Data in MPEM is not CORRECT!")
                         Form1.Update()
                     End If
-                    populate_display()
                     Form1.loading = False
                 Else
                     MsgBox(ml_string(651, "Vehicle was switched! Please connect back the original Vehicle"))
@@ -239,6 +239,7 @@ Partial Public Class Evdarel_Functions_Class
                     Next
                     Trace.WriteLine("Finished reading back what we wrote")
                     Form1.mpem_ecu_read = False
+                    populate_display()
                     If mpem_compare() Then
                         Trace.WriteLine("Write Complete")
                         Trace.Flush()
@@ -250,7 +251,6 @@ Partial Public Class Evdarel_Functions_Class
                         Form1.ToolStripStatusLabel2.Text = ml_string(650, "Write Failed - Try Again - Data in MPEM is not CORRECT!")
                         Form1.Update()
                     End If
-                    populate_display()
                     Form1.loading = False
                 Else
                     MsgBox(ml_string(651, "Vehicle was switched! Please connect back the original Vehicle"))

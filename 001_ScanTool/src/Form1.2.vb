@@ -186,7 +186,7 @@ Partial Public Class Form1
         Dim has() As Boolean = {CAN_MPEM_Has_Speed, CAN_MPEM_Has_Lake_Temp, CAN_MPEM_Has_Compass, CAN_MPEM_Has_Exterior_Temp,
                                 CAN_MPEM_Has_VTS, CAN_MPEM_Has_Bilge_Pump, CAN_MPEM_Has_Depth_Sounder, CAN_MPEM_Has_SpareOutput}
         For i = 0 To 7
-            show_value(MPEMInfo, names(i), If(has(i), "Yes", "No"))
+            option_box(MPEMInfo, "MPEM_Option_" & i, names(i), 24 + (i Mod 4) * 180, 340 + (i \ 4) * 26, AddressOf MPEM_Option_Changed).Checked = has(i)
         Next
     End Sub
 
@@ -200,12 +200,11 @@ Partial Public Class Form1
             GroupBox_ECM_Options.Visible = True
             run_CAN_batch("Can_load_ECM_VariantBits")
             Dim vcb()() As Boolean = {VCB1, VCB2, VCB3, VCB4, VCB5}
+            ' A row per variant byte 1..5, bits 7..0, each box captioned "byte.bit".
             For k = 0 To 4
-                Dim bits As String = ""
                 For n = 7 To 0 Step -1
-                    bits &= If(vcb(k)(n), "1", "0")
+                    option_box(GroupBox_ECM_Options, "VCB" & (k + 1) & "_" & n, (k + 1) & "." & n, 8 + (7 - n) * 36, 18 + k * 22, AddressOf ECM_Option_Changed).Checked = vcb(k)(n)
                 Next
-                show_value(GroupBox_ECM_Options, "Variant byte " & (k + 1) & " (bits 7..0)", bits)
             Next
         Else
             GroupBox_ECM_Options.Visible = False
