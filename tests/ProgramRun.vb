@@ -174,7 +174,8 @@ Public Class UpdaterRun
 End Class
 
 ' The ScanTool in an install folder with the libraries it uses, a stand-in for the Updater it
-' starts, and config/ as after an update to build 1000: the terms accepted, no update check.
+' starts, and config/ as after an update to build 1000: English chosen, the terms accepted, no
+' update check.
 Public Class ScanToolRun
     Inherits ProgramRun
 
@@ -187,6 +188,7 @@ Public Class ScanToolRun
         StandIn("SecureUpdater.exe")
         Directory.CreateDirectory(Path.Combine(Folder, "config"))
         Directory.CreateDirectory(Path.Combine(Folder, "trace"))
+        Config("Language.txt", "en")
         Config("Disclaimer.txt", "1")
         Config("ShowUpdate.txt", "false")
         Config("BuildNum.txt", "1000")

@@ -8,8 +8,8 @@ Imports System.IO
 Public Class SelectLanguage
 
     ''' <summary>
-    ''' always_show True: always ask. False: ask only when no usable choice is saved and there is
-    ''' more than English to choose from; otherwise apply the saved choice.
+    ''' always_show True: always ask. False: ask only when no usable choice is saved (a first
+    ''' start); otherwise apply the saved choice.
     ''' </summary>
     Public Sub LoadSettingsAndShow(ByVal always_show As Boolean)
         Dim functions As New Evdarel_Functions_Class
@@ -32,7 +32,7 @@ Public Class SelectLanguage
             If culture.Name = saved Then choice = culture
         Next
 
-        If always_show Or (choice Is Nothing And ListBox_Language.Items.Count > 1) Then
+        If always_show Or choice Is Nothing Then
             If choice Is Nothing Then ListBox_Language.SelectedIndex = 0 Else ListBox_Language.SelectedItem = choice
             If ShowDialog() = DialogResult.OK And ListBox_Language.SelectedItem IsNot Nothing Then
                 choice = ListBox_Language.SelectedItem
