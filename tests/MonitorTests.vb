@@ -2,7 +2,6 @@
 ' behind the licence check on the *-monitor scenarios, whose live values change between polls.
 Public Class MonitorTests
 
-    ' Brand Sea-Doo/Ski-Doo chosen (config/UnitofMeasure.txt "Metric" when asked); returns once the
     ' Selects the tab and presses the monitor button named.
     Private Shared Sub Press(ByVal form As ScanTool.Form1, ByVal tab As String, ByVal button As String)
         ScanToolHost.OnUi(Sub()

@@ -105,10 +105,9 @@ Public Class OutputTestsKeysTests
         Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("keys500k.scenario")
         Assert.Equal("F4 C9 F4 C9 F4 C9", Press(form, "Keys", "Button_Add_Normal_Key Button_Add_Learning_Key Button_Add_Rental_Key"))
         Assert.Equal("Key 1 Learning 601F33C1094A|Key 2 Normal 710A0152C4E8|Key 3 Learning 710A0252C4E9|Key 4 Rental 710A0352C4EA; Add Normal Key Add Learning Key Add Rental Key", Keys(form))
-        ' As File > Write to Vehicle does.
         ScanToolHost.OnUi(Sub()
                               Assert.True(form.CAN_NTW_Keys)
-                              Call New ScanTool.Evdarel_Functions_Class().write_data()
+                              form.WriteToVehicleToolStripMenuItem.PerformClick()
                               Assert.False(form.CAN_NTW_Keys)
                           End Sub)
         Assert.Contains(" F8 0B 02 60 1F 33 C1 09 4A 01 71 0A 01 52 C4 E8 02 71 0A 02 52 C4 E9 03 71 0A 03 52 C4 EA " & Expand("00 00*14") & " -> ", ScanToolHost.Journal())
@@ -119,7 +118,7 @@ Public Class OutputTestsKeysTests
         Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("dess_post.scenario")
         Assert.Equal("F2 03", Press(form, "Keys", "Button_Add_Normal_Key"))
         Assert.Equal("Key 1 Normal A1B2C3D4E5F6|Key 2 Rental 112233445566|Key 3 Normal 3C779012AB05; Add Normal Key", Keys(form))
-        ScanToolHost.OnUi(Sub() Call New ScanTool.Evdarel_Functions_Class().write_data())
+        ScanToolHost.OnUi(Sub() form.WriteToVehicleToolStripMenuItem.PerformClick())
         Assert.Equal({1, &H3C, &H77, &H90, &H12, &HAB, 5}, FTD2XX_NET.InterfaceStandIn.MpemImage().Skip(14).Take(7).Select(Function(x) CInt(x)))
         Assert.False(form.CAN_NTW_Keys)
     End Sub

@@ -29,9 +29,9 @@ Partial Public Class Evdarel_Functions_Class
     ''' checks only turn controls on, so state from an earlier fill can remain.
     ''' </summary>
     Sub BRP_Populate_Display()
-        ' Stays True from here to the end, so the change handlers of the controls filled here
-        ' (ETEC checkboxes included) do not take the display for an edit. Nothing resets it on an
-        ' exception, so a throw from an unguarded loader leaves it True.
+        ' Stays True from here until just before the output buttons are set, so those buttons and
+        ' the ETEC checkboxes are changed with it False. Nothing resets it on an exception, so a
+        ' throw from an unguarded loader leaves it True.
         Form1.loading2 = True
         Trace.WriteLine("Populating Display")
         Trace.WriteLine("APC = " + Form1.MPEM(249).ToString)
@@ -406,6 +406,8 @@ Partial Public Class Evdarel_Functions_Class
 
         If Form1.extreme_debug Then Trace.WriteLine("done loading " + TimeOfDay)
 
+        Form1.loading2 = False
+
         If CAN_DCB_options.Has_Installed("PTO SPARK") Then
             Form1.Btn_PTO_Spark.Visible = True
         Else
@@ -531,7 +533,6 @@ Partial Public Class Evdarel_Functions_Class
                 Form1.LED_ECU_Reverse.Visible = True
             End If
         End If
-        Form1.loading2 = False
 
     End Sub
 #End Region

@@ -17,8 +17,10 @@ Partial Public Class Form1
                 MsgBox("No VIN credits left")
                 Return
             End If
-            MPI_Send("F5 12" & Hex(credits - 1).PadLeft(2, "0"c), False)
-            TextBox_Vin_Limit.Text = (credits - 1).ToString
+            ' 97 and 98 in the credit register mean Revoked and Unlimited, never a count.
+            Dim left As Integer = If(credits - 1 = 97 Or credits - 1 = 98, 96, credits - 1)
+            MPI_Send("F5 12" & Hex(left).PadLeft(2, "0"c), False)
+            TextBox_Vin_Limit.Text = left.ToString
             ListBox1.Items.Add(get_ascii_MPEM2(134, 153))
             TextBox_Vin_Used.Text = ListBox1.Items.Count.ToString
         End If
@@ -92,7 +94,10 @@ Partial Public Class Form1
     Private Sub ETEC_Option_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles Chkb_With_Electric_Start.CheckedChanged, Chkb_With_Mechanical_Reverse.CheckedChanged, Chkb_With_Cooling_Fan.CheckedChanged, Chkb_With_Tuned_Pipe_Sensor.CheckedChanged
         If loading Or loading2 Then Return
         Dim bit As Integer = If(sender Is Chkb_With_Electric_Start, 2, If(sender Is Chkb_With_Mechanical_Reverse, 4, If(sender Is Chkb_With_Cooling_Fan, 8, &H80)))
-        If CType(sender, CheckBox).Checked = (bit = 2) Then ETEC_Variant_Bits(3) = ETEC_Variant_Bits(3) Or bit Else ETEC_Variant_Bits(3) = ETEC_Variant_Bits(3) And Not bit
+        Dim bits As Integer = If(CType(sender, CheckBox).Checked = (bit = 2), ETEC_Variant_Bits(3) Or bit, ETEC_Variant_Bits(3) And Not bit)
+        ' The display sets the boxes from the bits read (BRP_Populate_Display): that is no edit.
+        If bits = ETEC_Variant_Bits(3) Then Return
+        ETEC_Variant_Bits(3) = bits
         ETEC_CAN_NTW_ECM_Options = True
     End Sub
 

@@ -74,14 +74,14 @@ Partial Public Class Form1
         If mpem_type <> "DESS" And mpem_type <> "DI" Then Exit Sub
         MPEM_Hours_1 = MPEM(98)
         MPEM_Hours_2 = MPEM(99)
-        TextBox_MPEM_Hours.Text = (New Evdarel_Functions_Class).get_hours_mpem()
+        TextBox_MPEM_Hours.Text = functions.get_hours_mpem()
     End Sub
 
     Public Sub service()
         If mpem_type <> "DESS" And mpem_type <> "DI" Then Exit Sub
         MPEM_Service_1 = MPEM(101)
         MPEM_Service_2 = MPEM(102)
-        TextBox_MPEM_Service_Hours.Text = (New Evdarel_Functions_Class).get_service_hours_mpem()
+        TextBox_MPEM_Service_Hours.Text = functions.get_service_hours_mpem()
     End Sub
 
     ' DESS "Settings" tab: the service record held in the image.
@@ -127,13 +127,9 @@ Partial Public Class Form1
 
     Public Sub Load_CAN_Information()
         If CAN_Detected_ECU Then
-            run_CAN_batch("CAN_load_ECM_Information", "CAN_load_ECM_HardwareNum", "CAN_load_ECM_Module_Comp_Ident", "CAN_load_ECM_Fingerprint",
+            ' The ECM information record itself (F4C0) is read by the vehicle detection.
+            run_CAN_batch("CAN_load_ECM_HardwareNum", "CAN_load_ECM_Module_Comp_Ident", "CAN_load_ECM_Fingerprint",
                           If(m2_Dcb.Has_Installed("ETEC"), "Can_load_ECM_model_number_ETEC", "Can_load_ECM_model_number"))
-            Dim s As String = ""
-            For i = 0 To 31
-                s &= Hex(CAN_ECU_Hardware_Buffer(i)).PadLeft(2, "0"c)
-            Next
-            show_value(ECM, "ECM information", s)
         End If
         If CAN_Detected_MPEM And mpem_type = "250K" Then
             run_CAN_batch("Can_load_MPEM Control Number", "Can_load_MPEM_Software_Number", "Can_load_MPEM_Hours", "Can_load_MPEM_Service_Hours")

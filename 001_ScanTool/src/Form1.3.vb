@@ -32,6 +32,8 @@ Partial Public Class Form1
         USB_Close()
         chip_ID = ""
         Text_Hardware_Serial_Number.Text = ""
+        ' Only the licence read of the next interface may make the VIN editable again.
+        MPEM_Vin.ReadOnly = True
         MPEM_last_read_type = "FirstTimeRun"
         functions.Init_Toolbar_Icons()
         functions.First_Run_Showtabs()

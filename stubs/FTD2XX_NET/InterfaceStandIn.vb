@@ -1,5 +1,5 @@
 ' Stand-in written for this project: the USB interface and the vehicle behind it
-' (protocol.md 5.2-5.4). It cuts the host's bytes into commands, answers each one at once
+' as the program's transport sees it. It cuts the host's bytes into commands, answers each one at once
 ' (the reply is queued before FTDI.Write returns) and writes every command to a journal
 ' beside the scenario file (<scenario>.journal, new at each open):
 '   <seq> <command hex> -> <reply hex> | (none) | UNANSWERED
@@ -102,7 +102,8 @@ Namespace FTD2XX_NET
             Loop
         End Sub
 
-        ' protocol.md 5.3, and the commands the program's own added code chose (README)
+        ' The length of each command the program sends (default 2 bytes), those its added code
+        ' chose included (README, "Requests the code holds no bytes for")
         Private Shared Function CommandLength(ByVal op As Integer) As Integer
             Select Case op
                 Case &HF211 : Return 258

@@ -17,7 +17,7 @@
 '   "text"                          the ASCII bytes of text (no " | # ; -> inside)
 '   XX*N                            byte XX repeated N (decimal) times, e.g. FF*63
 '   ??                              any byte (REQUEST only), e.g. F4 17 ?? ?? 01 02 21 1E 00*4
-' Commands are cut out of the host's byte stream by the lengths of protocol.md 5.3, so a
+' Commands are cut out of the host's byte stream by the length table of InterfaceStandIn, so a
 ' REQUEST must have that length to match. Lines for F5 (licence memory) are not used, and
 ' F2 01/02/11/12/4B are served from the image when the scenario has one (F2 34, the DI MPEM's
 ' answer, comes from a line).
