@@ -10,10 +10,6 @@ Public Class MonitorTests
                           End Sub)
     End Sub
 
-    Private Shared Function Sent(ByVal request As String) As Integer
-        Return ScanToolHost.Journal().Split({vbLf}, StringSplitOptions.None).Count(Function(l) l.Contains(" " & request & " ->"))
-    End Function
-
     ' A gauge host's needle (the first pointer of its scale) and seven-segment readout.
     Private Shared Function Needle(ByVal host As NextUI.BaseUI.BaseUI) As Double
         Return host.Frame.SelectMany(Function(f) f.ScaleCollection).Cast(Of Object).First().Pointer(0).Value
@@ -40,10 +36,10 @@ Public Class MonitorTests
         ScanToolHost.WaitUntil(Function() form.Data_RPM_Gauge = 3200, "the second RPM poll")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal("Stop Monitor", Captions(form))
-                              Assert.Equal(0, Sent("F6 05"))
+                              Assert.Equal(0, ScanToolHost.Sent("F6 05"))
                           End Sub)
         Press(form, "Indicators", "Button_Monitor_LED")
-        Dim rpm As Integer = Sent("F6 07")
+        Dim rpm As Integer = ScanToolHost.Sent("F6 07")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal("Start Monitor", Captions(form))
                               Assert.False(form.Monitor_Enabled)
@@ -51,10 +47,10 @@ Public Class MonitorTests
                           End Sub)
         Assert.Equal(0, ScanToolHost.OnUi(gauges))
         Threading.Thread.Sleep(600)
-        Assert.Equal({rpm, 0}, {Sent("F6 07"), Sent("F6 05")})
+        Assert.Equal({rpm, 0}, {ScanToolHost.Sent("F6 07"), ScanToolHost.Sent("F6 05")})
         Press(form, "Indicators", "Button_Monitor_LED")
         ScanToolHost.WaitUntil(Function() form.LED_ECU_TOPS.Checked, "the second lamp poll")
-        Assert.Equal(rpm, Sent("F6 07"))
+        Assert.Equal(rpm, ScanToolHost.Sent("F6 07"))
     End Sub
 
     ' Each poll's value reaches its gauge, converted from the metric reading unless Metric is set;
@@ -88,7 +84,7 @@ Public Class MonitorTests
                               Assert.True(form.Monitor_DESS_Status.Visible)
                               Assert.Equal(Drawing.Color.GreenYellow, form.Monitor_DESS_Status.ForeColor)
                           End Sub)
-        Assert.Equal(0, Sent("F6 14"))
+        Assert.Equal(0, ScanToolHost.Sent("F6 14"))
     End Sub
 
     ' The throttle readouts of the ECM settings tabs, TPS group or ETEC group.
@@ -135,20 +131,20 @@ Public Class MonitorTests
     Public Sub Polls_never_overlap_and_pause_while_the_timers_are_held()
         Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can250k-monitor.scenario")
         Press(form, "Monitor", "Button_Monitor")
-        ScanToolHost.WaitUntil(Function() Sent("F6 07") >= 1, "the first poll")
+        ScanToolHost.WaitUntil(Function() ScanToolHost.Sent("F6 07") >= 1, "the first poll")
         Dim functions As ScanTool.Evdarel_Functions_Class = ScanToolHost.OnUi(Function() New ScanTool.Evdarel_Functions_Class)
         ScanToolHost.OnUi(Sub() form.monitor_processing = True)
-        Dim n As Integer = Sent("F6 07")
+        Dim n As Integer = ScanToolHost.Sent("F6 07")
         Threading.Thread.Sleep(600)
-        Assert.Equal(n, Sent("F6 07"))
+        Assert.Equal(n, ScanToolHost.Sent("F6 07"))
         ScanToolHost.OnUi(AddressOf functions.timer_hold)
         Threading.Thread.Sleep(600)
-        Assert.Equal(n, Sent("F6 07"))
+        Assert.Equal(n, ScanToolHost.Sent("F6 07"))
         ScanToolHost.OnUi(Sub()
                               Assert.False(form.monitor_processing)
                               functions.timer_restart()
                           End Sub)
-        ScanToolHost.WaitUntil(Function() Sent("F6 07") > n, "the polls to resume")
+        ScanToolHost.WaitUntil(Function() ScanToolHost.Sent("F6 07") > n, "the polls to resume")
     End Sub
 
 End Class

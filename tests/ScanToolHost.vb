@@ -144,6 +144,16 @@ Public Class ScanToolHost
         End If
     End Sub
 
+    ''' <summary>How many times the stand-in received this command (hex as the journal spaces it).</summary>
+    Public Shared Function Sent(ByVal request As String) As Integer
+        Return Journal().Split({vbLf}, StringSplitOptions.None).Count(Function(l) l.Contains(" " & request & " ->"))
+    End Function
+
+    ''' <summary>The names of the tab pages shown, in order.</summary>
+    Public Shared Function Tabs(ByVal form As ScanTool.Form1) As String
+        Return String.Join(" ", form.Main.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
+    End Function
+
     ''' <summary>The journal of commands the interface stand-in received.</summary>
     Public Shared Function Journal() As String
         Return File.ReadAllText(FTD2XX_NET.InterfaceStandIn.JournalPath)

@@ -2,18 +2,10 @@
 ' the program's start behind the licence check on the vehicle scenarios of tests/scenarios.
 Public Class VehicleDetectionTests
 
-    Private Shared Function Tabs(ByVal form As ScanTool.Form1) As String
-        Return String.Join(" ", form.Main.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
-    End Function
-
     ' The rows of the value list shown below the controls of host, "caption=value".
     Private Shared Function Values(ByVal host As Control) As String
         Dim lv As ListView = host.Controls.OfType(Of ListView).Single()
         Return String.Join("|", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & i.SubItems(1).Text))
-    End Function
-
-    Private Shared Function Count(ByVal text As String, ByVal part As String) As Integer
-        Return (text.Length - text.Replace(part, "").Length) \ part.Length
     End Function
 
     <Theory>
@@ -47,7 +39,7 @@ Public Class VehicleDetectionTests
     <InlineData("is.scenario", "VinUsed Vehicle Keys CAN_ECU_Settings Faults EActivate Activate_iS Monitor History History2 History5 History3 ECM MPEMInfo Cluster Config Report_Config")>
     Public Sub The_tabs_are_those_the_option_tables_allow(ByVal scenario As String, ByVal tabs As String)
         Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle(scenario)
-        ScanToolHost.OnUi(Sub() Assert.Equal(tabs, VehicleDetectionTests.Tabs(form)))
+        ScanToolHost.OnUi(Sub() Assert.Equal(tabs, ScanToolHost.Tabs(form)))
     End Sub
 
     <Fact>
@@ -142,19 +134,19 @@ Public Class VehicleDetectionTests
     <Fact>
     Public Sub A_vehicle_is_read_once_while_it_stays_and_dropped_when_taken_away()
         Dim form As ScanTool.Form1 = ScanToolHost.StartProgram("interface-only.scenario", "Btn_SeaDoo_and_SkiDoo")
-        ScanToolHost.WaitUntil(Function() Count(ScanToolHost.Journal(), " F4 11 ->") >= 2, "two searches")
+        ScanToolHost.WaitUntil(Function() ScanToolHost.Sent("F4 11") >= 2, "two searches")
         ScanToolHost.OnUi(Sub() Assert.Same(form.Vehicle_Disconnected_Image, form.ToolStripSplitButton2.Image))
         ScanToolHost.UseScenario("can500k.scenario")
         ScanToolHost.OnUi(Sub() FTD2XX_NET.InterfaceStandIn.ReloadScenario())
         ScanToolHost.WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Connected_Image, "the vehicle")
         ' Detection and the fault read ask the ECM once each; then each tick asks again.
-        ScanToolHost.WaitUntil(Function() Count(ScanToolHost.Journal(), " FE EF 07 10 01 ->") >= 4, "two presence checks")
-        Assert.Equal(1, Count(ScanToolHost.Journal(), " F4 80 ->"))
+        ScanToolHost.WaitUntil(Function() ScanToolHost.Sent("FE EF 07 10 01") >= 4, "two presence checks")
+        Assert.Equal(1, ScanToolHost.Sent("F4 80"))
         ScanToolHost.UseScenario("interface-only.scenario")
         ScanToolHost.OnUi(Sub() FTD2XX_NET.InterfaceStandIn.ReloadScenario())
         ScanToolHost.WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Disconnected_Image, "the vehicle gone")
         ScanToolHost.OnUi(Sub()
-                              Assert.Equal("VinUsed About Config Report_Config", Tabs(form))
+                              Assert.Equal("VinUsed About Config Report_Config", ScanToolHost.Tabs(form))
                               Assert.Equal("FirstTimeRun", form.MPEM_last_read_type)
                               Assert.True(form.Timer_MPEM_ECU_Detection.Enabled)
                           End Sub)

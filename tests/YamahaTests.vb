@@ -7,28 +7,20 @@ Public Class YamahaTests
         Return form
     End Function
 
-    Private Shared Function Tabs(ByVal form As ScanTool.Form1) As String
-        Return String.Join(" ", form.Main.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))
-    End Function
-
-    Private Shared Function Sent(ByVal request As String) As Integer
-        Return ScanToolHost.Journal().Split({vbLf}, StringSplitOptions.None).Count(Function(l) l.Contains(" " & request & " ->"))
-    End Function
-
     <Fact>
     Public Sub Detection_reads_the_ECU_once_and_returns_to_the_first_run_tabs_while_it_is_away()
         Dim form As ScanTool.Form1 = ScanToolHost.StartProgram("yamaha_outboard.scenario", "Btn_Yamaha")
         Const shown As String = "VinUsed About Yamaha Faults Monitor_Yamaha Yamaha_Indicators Activate_Y History5 Config Report_Config"
-        ScanToolHost.WaitUntil(Function() Tabs(form) = shown, "the Yamaha tabs")
+        ScanToolHost.WaitUntil(Function() ScanToolHost.Tabs(form) = shown, "the Yamaha tabs")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal("0000", form.m_Diagnosis_Code_Bytes)
                               Assert.Equal("6AW01234", form.Textbox_Yamaha_ECU_Serial_Number.Text)
                               Assert.Equal("500", form.TextBox_Yamha_Engine_Hours.Text)
                               Assert.Same(form.Vehicle_Connected_Image, form.ToolStripSplitButton2.Image)
                           End Sub)
-        ScanToolHost.WaitUntil(Function() Tabs(form) = "VinUsed About Config Report_Config" AndAlso form.ToolStripSplitButton2.Image Is form.Vehicle_Disconnected_Image, "the vehicle to be gone")
-        ScanToolHost.WaitUntil(Function() Tabs(form) = shown, "the vehicle to be found again")
-        Assert.Equal(2, Sent("D0 03"))
+        ScanToolHost.WaitUntil(Function() ScanToolHost.Tabs(form) = "VinUsed About Config Report_Config" AndAlso form.ToolStripSplitButton2.Image Is form.Vehicle_Disconnected_Image, "the vehicle to be gone")
+        ScanToolHost.WaitUntil(Function() ScanToolHost.Tabs(form) = shown, "the vehicle to be found again")
+        Assert.Equal(2, ScanToolHost.Sent("D0 03"))
     End Sub
 
     <Fact>
@@ -57,7 +49,7 @@ Public Class YamahaTests
                               form.Button_Clear_Faults.PerformClick()
                               Assert.Empty(form.Faults_TreeView1.Nodes)
                           End Sub)
-        Assert.Equal(1, Sent("D0 09"))
+        Assert.Equal(1, ScanToolHost.Sent("D0 09"))
     End Sub
 
     <Fact>
@@ -101,7 +93,7 @@ Public Class YamahaTests
                               Next
                           End Sub)
         For Each request In {"D0 0B", "D0 0C", "D0 0D", "D0 0E", "D0 0F", "D0 10", "D0 11"}
-            Assert.Equal(1, Sent(request))
+            Assert.Equal(1, ScanToolHost.Sent(request))
         Next
     End Sub
 
@@ -116,7 +108,7 @@ Public Class YamahaTests
         ScanToolHost.WaitUntil(Function() dialog() IsNot Nothing AndAlso dialog().TextBox1.Text = "1800", "the engine speed in the dialog")
         ScanToolHost.Answer("Dialog_Drop_Cylinder", DialogResult.OK)
         ScanToolHost.WaitUntil(Function() dialog() Is Nothing, "the dialog to close")
-        Assert.Equal(1, Sent("D0 14"))
+        Assert.Equal(1, ScanToolHost.Sent("D0 14"))
     End Sub
 
 End Class
