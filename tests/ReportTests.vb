@@ -18,7 +18,7 @@ Public Class ReportTests
                               Assert.Equal("Harbour Marine" & vbCrLf & "1 Dock Road", report.TextBox_Address.Value)
                               Assert.Equal(New Drawing.Size(8, 4), DirectCast(report.PictureBox1.Value, Drawing.Image).Size)
                               Assert.Equal("<b>VIN:</b> YDV24680E909<br><b>Model:</b> 175C SeaDoo RXT<br><b>Engine Number:</b> 8120457<br><b>Owner:</b> SEA RENTALS INC<br>" &
-                                           "<b>Purchase Date:</b> 200904<br><b>Application Code:</b> FF<br><b>Total Hours:</b> 22<br><b>Total Minutes:</b> 30<br>", report.Html_summery.Value)
+                                           "<b>Purchase Date:</b> 200904<br><b>Application Code:</b> FF<br><b>Total Hours:</b> 22<br><b>Total Minutes:</b> 30<br><b>Last Serviced By:</b> MARIN<br>", report.Html_summery.Value)
                               Assert.Equal("<b>Active Faults</b><br>ECU P0106 - Manifold atmospheric pressure (Intake Pressure Sensor) sensor out of range<br>", report.Html_active.Value)
                               Assert.Equal("<b>Occurred Faults</b><br>ECU P0112 - Intake manifold shorted to ground or open circuit<br>", report.Html_Occurred.Value)
                               Assert.Equal({15, 7, 0, 0}, report.Chart1.Series(0).Items.Select(Function(i) CInt(i.YValue)))

@@ -149,6 +149,12 @@ Public Class ScanToolHost
         Return Journal().Split({vbLf}, StringSplitOptions.None).Count(Function(l) l.Contains(" " & request & " ->"))
     End Function
 
+    ''' <summary>Waits, as a user pauses after the read, until the detection timer has asked the vehicle again.</summary>
+    Public Shared Sub WaitForDetectionTick()
+        Dim before As Integer = Journal().Length
+        WaitUntil(Function() Journal().Length > before, "a detection tick")
+    End Sub
+
     ''' <summary>The names of the tab pages shown, in order.</summary>
     Public Shared Function Tabs(ByVal form As ScanTool.Form1) As String
         Return String.Join(" ", form.Main.TabPages.Cast(Of TabPage).Select(Function(t) t.Name))

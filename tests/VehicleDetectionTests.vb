@@ -50,6 +50,17 @@ Public Class VehicleDetectionTests
                                            {form.MPEM_Vin.Text, form.MPEM_Engine.Text, form.MPEM_Customer.Text, form.MPEM_Purchase_Date.Text, form.MPEM_AppCode.Text, form.MPEM_TotalHours.Text, form.MPEM_TotalMin.Text})
                               Assert.Equal("25 Hours", form.TextBox_MPEM_Service_Hours.Text.Trim())
                               Assert.Equal("Last service date (YYMMDD)=080512|Serviced by=DLR001|Portside service hours=25 Hours  0 Min|Starboard service hours=5 Hours  0 Min|Rental hours=4 Hours  0 Min", Values(form.Settings))
+                              Assert.Equal("DLR001", form.Label_LastServicedBy.Text)
+                          End Sub)
+        ' Taken away, then a single-engine boat (application code 02): only its own rows.
+        For Each vehicle In {"interface-only.scenario", "dess-switched.scenario"}
+            ScanToolHost.UseScenario(vehicle)
+            ScanToolHost.OnUi(Sub() FTD2XX_NET.InterfaceStandIn.ReloadScenario())
+            ScanToolHost.WaitUntil(Function() form.MPEM_last_read_type = If(vehicle = "interface-only.scenario", "FirstTimeRun", "DESS"), vehicle)
+        Next
+        ScanToolHost.OnUi(Sub()
+                              Assert.Equal("Last service date (YYMMDD)=|Serviced by=SHOP22|Service hours=0 Hours  0 Min|Rental hours=0 Hours  0 Min", Values(form.Settings))
+                              Assert.Equal("SHOP22", form.Label_LastServicedBy.Text)
                           End Sub)
     End Sub
 
@@ -108,6 +119,7 @@ Public Class VehicleDetectionTests
     Public Sub The_MPEM_information_and_the_lamps_the_vehicle_has()
         Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can250k.scenario")
         ScanToolHost.OnUi(Sub()
+                              Assert.Equal("TECH0", form.Label_LastServicedBy.Text)
                               Assert.Equal({"180 Hours", "25 Hours", "2780012345", "03", "K0417"},
                                            {form.TextBox_MPEM_Hours.Text.Trim(), form.TextBox_MPEM_Service_Hours.Text.Trim(), form.TextBox_MPEM_BRP_Software_Number.Text, form.TextBox_MPEM_Diagnosis_Version.Text, form.TextBox_MPEM_Control_Number.Text})
                               Assert.Equal("Speed|Lake temperature|VTS", String.Join("|", form.MPEMInfo.Controls.OfType(Of CheckBox).Where(Function(c) c.Checked).Select(Function(c) c.Text)))

@@ -12,8 +12,9 @@ Public Class WriteTests
                                  End Function)
     End Function
 
-    ' The edit, then File > Write to Vehicle.
+    ' The edit, then File > Write to Vehicle, after a pause that lets the detection timer ask again.
     Private Shared Function Write(ByVal form As ScanTool.Form1, ByVal edit As Action) As String
+        ScanToolHost.WaitForDetectionTick()
         Return Sent(Sub()
                         edit()
                         form.WriteToVehicleToolStripMenuItem.PerformClick()
@@ -79,6 +80,21 @@ Public Class WriteTests
         Next
         Assert.DoesNotContain("F4 17", Write(form, Sub() Return))
         Assert.Contains("No VIN credits left", ScanToolHost.Messages)
+    End Sub
+
+    ' A module without a VIN asks for one while it is read (NeedVin); Write to Vehicle sends it.
+    <Fact>
+    Public Sub A_VIN_entered_for_a_module_without_one_is_written()
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can250k.scenario", beforeStart:=Sub()
+                                                                  Dim device As String = Environment.GetEnvironmentVariable("EVDAREL_DEVICE")
+                                                                  File.WriteAllText(device, "F4 80 -> 07 10 01 10 13 61 90 20*3  07 10 01 21 20*6  07 10 01 22 20*6  07 10 01 23 20 20 00*4" & vbLf & File.ReadAllText(device))
+                                                                  ScanToolHost.Answer("NeedVin", New Action(Of Form)(Sub(dialog)
+                                                                                                                         CType(dialog, ScanTool.NeedVin).TextBox_VIN.Text = "YDV12345A606"
+                                                                                                                         CType(dialog, ScanTool.NeedVin).OK_Button.PerformClick()
+                                                                                                                     End Sub))
+                                                              End Sub)
+        ScanToolHost.OnUi(Sub() Assert.Equal("YDV12345A606", form.MPEM_Vin.Text.Trim()))
+        Assert.Contains("F8 03 59 44 56 31 32 33 34 35 41 36 30 36 00 00 00 00 00 00 00 00 00 ->", Write(form, Sub() Return))
     End Sub
 
     <Fact>
@@ -184,6 +200,7 @@ Public Class WriteTests
     <Fact>
     Public Sub The_throttle_closed_position_is_reset()
         Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("sdi.scenario")
+        ScanToolHost.WaitForDetectionTick()
         InOrder("F8 20 -> 01|F8 30 -> 70", Sent(Sub()
                                                          form.Main.SelectedTab = form.CAN_ECU_Settings
                                                          form.Button_Reset_TPS.PerformClick()
@@ -213,16 +230,17 @@ Public Class WriteTests
                           End Sub)
     End Sub
 
-    ' Another vehicle behind the open interface: refused unless the licence is unlimited, which
-    ' writes without reading the vehicle first.
+    ' Another vehicle put behind the open interface after a detection tick, just before the write:
+    ' refused unless the licence is unlimited, which writes without reading the vehicle first.
     <Theory>
     <InlineData(False)>
     <InlineData(True)>
     Public Sub A_switched_vehicle_is_refused_unless_unlimited(ByVal unlimited As Boolean)
         Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("dess.scenario", beforeStart:=Sub() If unlimited Then FTD2XX_NET.InterfaceStandIn.SetLicenceRegister(&H8, &H62))
-        ScanToolHost.UseScenario("dess-switched.scenario")
-        ScanToolHost.OnUi(Sub() FTD2XX_NET.InterfaceStandIn.ReloadScenario())
-        Dim journal As String = Write(form, Sub() Return)
+        Dim journal As String = Write(form, Sub()
+                                                ScanToolHost.UseScenario("dess-switched.scenario")
+                                                FTD2XX_NET.InterfaceStandIn.ReloadScenario()
+                                            End Sub)
         Assert.Equal(Not unlimited, ScanToolHost.Messages.Contains("Vehicle was switched! Please connect back the original Vehicle"))
         Assert.Equal(unlimited, journal.Contains("F2 11"))
         Assert.Equal(If(unlimited, "F2 11", "F2 01"), Text.RegularExpressions.Regex.Match(journal, "F2 (01|11)").Value)

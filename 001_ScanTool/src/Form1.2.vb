@@ -84,8 +84,10 @@ Partial Public Class Form1
         TextBox_MPEM_Service_Hours.Text = functions.get_service_hours_mpem()
     End Sub
 
+    ' Who serviced the vehicle last (Vehicle tab): image bytes 243-248, for CAN the ECM's F4CF record.
     ' DESS "Settings" tab: the service record held in the image.
     Public Sub Load_Settings()
+        Label_LastServicedBy.Text = get_ascii_MPEM(243, 248).Trim
         If mpem_type <> "DESS" Then Exit Sub
         Dim opts As New DESS_MPEM_Options_class
         opts.App_Code_Bytes = Hex(MPEM(249))

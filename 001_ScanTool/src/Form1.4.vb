@@ -3,8 +3,9 @@ Option Explicit On
 
 ' Sea-Doo / Ski-Doo vehicle detection. Each tick of Timer_MPEM_ECU_Detection (brand "BRP") looks
 ' for a DI or DESS MPEM, then for the modules of a CAN vehicle at 250K or 500K; a vehicle found is
-' read once and shown. While it stays, a tick only repeats the request it answered; when it no
-' longer answers, the display returns to the disconnected state and the search starts again.
+' read once and shown. While it stays, a tick only repeats the request it answered and drops the
+' reply, so that nothing waits for the next read; when it no longer answers, the display returns
+' to the disconnected state and the search starts again.
 Partial Public Class Form1
     ' The request the vehicle shown answered, and the reply length that counts as an answer.
     Private m4_probe As String
@@ -15,6 +16,7 @@ Partial Public Class Form1
         Timer_MPEM_ECU_Detection.Enabled = False
         If MPEM_last_read_type <> "FirstTimeRun" Then
             If Not BRP_Answers(m4_probe, m4_probe_len) Then BRP_Vehicle_Removed()
+            USB_Buffer_Cleaner()
         ElseIf BRP_Find_Vehicle() Then
             BRP_Read_Vehicle()
         End If
@@ -70,6 +72,10 @@ Partial Public Class Form1
     Private Sub BRP_Read_Vehicle()
         Trace.WriteLine("Vehicle found: " & mpem_type)
         ToolStripProgressBar1.Value = 0
+        ' The value lists (show_value) start empty for each vehicle.
+        For Each host As Control In {Settings, Cluster}
+            host.Controls("Values_" & host.Name)?.Dispose()
+        Next
         If mpem_type = "250K" Or mpem_type = "500K" Then BRP_Read_CAN()
         BRP_Read_DI_RFI()
         ' ShowTabs and Show_Indicators read the application code before BRP_Populate_Display sets it.
@@ -111,6 +117,7 @@ Partial Public Class Form1
         Dim r As New List(Of String) From {If(etec, "CAN_load_ECM_Vin_ETEC", "CAN_load_ECM_Vin"), If(etec, "CAN_load_ECM_owner_ETEC", "CAN_load_ECM_owner"),
             If(etec, "Can_load_ECM_engine_number_ETEC", If(m2_Dcb.Has_Installed("POWERTEK"), "Can_load_ECM_engine_number2", "Can_load_ECM_engine_number")),
             "Can_load_ECM_Total_engine_hours" & hours, "Can_load_ECM_Total_service_hours" & hours, If(etec, "Can_load_ECM_delivery_date_ETEC", "Can_load_ECM_delivery_date")}
+        If Not etec Then r.Add("Can_load_ECM_last_service_by")
         If m2_Dcb.Has_Installed("IGNITION OFFSET") Then r.Add("Can_load_Ignition_Offset")
         If m2_Dcb.Has_Installed("POWERTEK TIMING") Then r.Add("CAN_load_PowerTek_Timing")
         If m2_Dcb.Has_Installed("NORMAL KEY") Then r.AddRange(If(etec, {"CAN_Load_Key_Count_ETEC", "CAN_load_keys_ETEC"}, {"CAN_Load_Key_Count", "CAN_load_keys"}))

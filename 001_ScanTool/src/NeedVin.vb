@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Asked when the module's VIN field (MPEM 134-153) is empty. OK puts the entered VIN there as the
-''' VIN loaders do: the characters from MPEM(134), zero bytes after them.
+''' VIN loaders do: the characters from MPEM(134), zero bytes after them; Write to Vehicle sends it
+''' to the module as an edit of the VIN box does.
 ''' </summary>
 Public Class NeedVin
     ' A 17-character VIN or a 12-character hull ID, letters and digits only.
@@ -13,6 +14,7 @@ Public Class NeedVin
             Form1.MPEM(134 + i) = If(i < TextBox_VIN.Text.Length, Asc(TextBox_VIN.Text(i)), 0)
         Next
         Trace.WriteLine("VIN entered: " & TextBox_VIN.Text)
+        Form1.CAN_NTW_Vin = True
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
