@@ -27,6 +27,14 @@ Public Class ProgramRun
         IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, file), Path.Combine(Folder, If(asName, file)))
     End Sub
 
+    ''' <summary>Copies the built ScanTool with the libraries it uses into the install folder.</summary>
+    Protected Sub InstallScanTool()
+        Install("EvdaRel.exe")
+        For Each name As Reflection.AssemblyName In GetType(ScanTool.Form1).Assembly.GetReferencedAssemblies()
+            If File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name.Name & ".dll")) Then Install(name.Name & ".dll")
+        Next
+    End Sub
+
     ''' <summary>Stands in for the program that this one starts: it notes its arguments in started.txt.</summary>
     Protected Sub StandIn(ByVal exeName As String)
         IO.File.WriteAllText(Path.Combine(Folder, exeName), "#!/bin/sh" & vbLf & "echo ""started $@"" > started.txt" & vbLf)
@@ -153,6 +161,8 @@ Public Class ProgramRun
             p.Kill()
             p.WaitForExit()
         Next
+        ' and what the programs started from the folder
+        Run("pkill", "-f " & Root)
         Try
             Directory.Delete(Root, True)
         Catch
@@ -161,14 +171,20 @@ Public Class ProgramRun
 
 End Class
 
-' The Updater in an install folder, with a stand-in for the ScanTool it starts.
+' The Updater in an install folder, with the ScanTool it starts (set up as after its first start) or
+' a stand-in for it.
 Public Class UpdaterRun
     Inherits ProgramRun
 
-    Public Sub New(Optional ByVal folderName As String = "EvdaRel", Optional ByVal updaterName As String = "SecureUpdater.exe")
+    Public Sub New(Optional ByVal folderName As String = "EvdaRel", Optional ByVal updaterName As String = "SecureUpdater.exe", Optional ByVal scanTool As Boolean = False)
         MyBase.New(folderName, "SecureUpdater.exe")
         Install("SecureUpdater.exe", updaterName)
-        StandIn("EvdaRel.exe")
+        If Not scanTool Then StandIn("EvdaRel.exe") : Return
+        InstallScanTool()
+        Directory.CreateDirectory(Path.Combine(Folder, "config"))
+        For Each setting In {"Language.txt|en", "Disclaimer.txt|1", "ShowUpdate.txt|false"}
+            File.WriteAllText(Path.Combine(Folder, "config", setting.Split("|"c)(0)), setting.Split("|"c)(1))
+        Next
     End Sub
 
 End Class
@@ -181,10 +197,7 @@ Public Class ScanToolRun
 
     Public Sub New()
         MyBase.New("EvdaRel", "EvdaRel.exe")
-        Install("EvdaRel.exe")
-        For Each name As Reflection.AssemblyName In GetType(ScanTool.Form1).Assembly.GetReferencedAssemblies()
-            If File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name.Name & ".dll")) Then Install(name.Name & ".dll")
-        Next
+        InstallScanTool()
         StandIn("SecureUpdater.exe")
         Directory.CreateDirectory(Path.Combine(Folder, "config"))
         Directory.CreateDirectory(Path.Combine(Folder, "trace"))

@@ -22,13 +22,14 @@ Public Class UpdaterTests
 
     <Fact>
     Public Sub Update_fetches_the_manifest_files_writes_the_build_number_and_starts_the_program()
-        Using run As UpdaterRun = PublishedUpdate(New UpdaterRun())
+        Using run As UpdaterRun = PublishedUpdate(New UpdaterRun(scanTool:=True))
             File.WriteAllText(Path.Combine(run.Folder, "Update_Notes.txt"), "old notes")
             UpdaterRun.AwaitExit(run.Start())
             Assert.Equal("1001", run.ReadFile("config/BuildNum.txt"))
             Assert.Equal("notes of build 1001", run.ReadFile("Update_Notes.txt"))
             Assert.True(Directory.Exists(Path.Combine(run.Folder, "trace")))
-            Assert.Equal("started", run.ReadFile("started.txt"))
+            ' the ScanTool, started from the folder, opens its window on the new build
+            ProgramRun.WaitForWindow("EvdaRel Build:1001")
             ' a manifest line that leads out of the program folder is neither deleted nor written
             Assert.False(File.Exists(Path.Combine(run.Root, "outside.txt")))
         End Using

@@ -296,7 +296,7 @@ Err_Handler:
                     If (File.Exists(My.Application.Info.DirectoryPath.ToString + "\SecureUpdater.exe")) Then
                         Trace.WriteLine("Launching Secure Updater")
                         Trace.Flush()
-                        Shell(My.Application.Info.DirectoryPath.ToString + "\SecureUpdater.exe", AppWinStyle.NormalFocus)
+                        Shell(My.Application.Info.DirectoryPath.ToString + Path.DirectorySeparatorChar + "SecureUpdater.exe", AppWinStyle.NormalFocus)
                         End ' quit program
                     Else
                         Trace.WriteLine("Launching OLD EvdaRel SecureUpdater")

@@ -317,7 +317,7 @@ Public Class Form1
 
             If (File.Exists("./config/Mode.txt")) Then
                 If apptype = "CDP" Then
-                    Call Shell((My.Application.Info.DirectoryPath.ToString & "\EvdaRel.exe -beta"), AppWinStyle.NormalFocus, False)
+                    Call Shell((My.Application.Info.DirectoryPath.ToString & Path.DirectorySeparatorChar & "EvdaRel.exe -beta"), AppWinStyle.NormalFocus, False)
                 ElseIf apptype = "API" Then
                     Call Shell((My.Application.Info.DirectoryPath.ToString & "\APIScanTool.exe -beta"), AppWinStyle.NormalFocus, False)
                 Else
@@ -326,7 +326,7 @@ Public Class Form1
                 End
             Else
                 If apptype = "CDP" Then
-                    Call Shell((My.Application.Info.DirectoryPath.ToString & "\EvdaRel.exe"), AppWinStyle.NormalFocus, False)
+                    Call Shell((My.Application.Info.DirectoryPath.ToString & Path.DirectorySeparatorChar & "EvdaRel.exe"), AppWinStyle.NormalFocus, False)
                 ElseIf apptype = "API" Then
                     Call Shell((My.Application.Info.DirectoryPath.ToString & "\APIScanTool.exe"), AppWinStyle.NormalFocus, False)
                 Else
