@@ -27,12 +27,23 @@ Public Class ProgramRun
         IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, file), Path.Combine(Folder, If(asName, file)))
     End Sub
 
-    ''' <summary>Copies the built ScanTool with the libraries it uses into the install folder.</summary>
+    ''' <summary>
+    ''' Copies the built ScanTool with the libraries it uses into the install folder, with config/ as
+    ''' after its first start: English chosen, the terms accepted, no update check.
+    ''' </summary>
     Protected Sub InstallScanTool()
         Install("EvdaRel.exe")
         For Each name As Reflection.AssemblyName In GetType(ScanTool.Form1).Assembly.GetReferencedAssemblies()
             If File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name.Name & ".dll")) Then Install(name.Name & ".dll")
         Next
+        Directory.CreateDirectory(Path.Combine(Folder, "config"))
+        Config("Language.txt", "en")
+        Config("Disclaimer.txt", "1")
+        Config("ShowUpdate.txt", "false")
+    End Sub
+
+    Public Sub Config(ByVal name As String, ByVal text As String)
+        File.WriteAllText(Path.Combine(Folder, "config", name), text)
     End Sub
 
     ''' <summary>Stands in for the program that this one starts: it notes its arguments in started.txt.</summary>
@@ -179,19 +190,13 @@ Public Class UpdaterRun
     Public Sub New(Optional ByVal folderName As String = "EvdaRel", Optional ByVal updaterName As String = "SecureUpdater.exe", Optional ByVal scanTool As Boolean = False)
         MyBase.New(folderName, "SecureUpdater.exe")
         Install("SecureUpdater.exe", updaterName)
-        If Not scanTool Then StandIn("EvdaRel.exe") : Return
-        InstallScanTool()
-        Directory.CreateDirectory(Path.Combine(Folder, "config"))
-        For Each setting In {"Language.txt|en", "Disclaimer.txt|1", "ShowUpdate.txt|false"}
-            File.WriteAllText(Path.Combine(Folder, "config", setting.Split("|"c)(0)), setting.Split("|"c)(1))
-        Next
+        If scanTool Then InstallScanTool() Else StandIn("EvdaRel.exe")
     End Sub
 
 End Class
 
 ' The ScanTool in an install folder with the libraries it uses, a stand-in for the Updater it
-' starts, and config/ as after an update to build 1000: English chosen, the terms accepted, no
-' update check.
+' starts, and config/ as after an update to build 1000.
 Public Class ScanToolRun
     Inherits ProgramRun
 
@@ -199,16 +204,8 @@ Public Class ScanToolRun
         MyBase.New("EvdaRel", "EvdaRel.exe")
         InstallScanTool()
         StandIn("SecureUpdater.exe")
-        Directory.CreateDirectory(Path.Combine(Folder, "config"))
         Directory.CreateDirectory(Path.Combine(Folder, "trace"))
-        Config("Language.txt", "en")
-        Config("Disclaimer.txt", "1")
-        Config("ShowUpdate.txt", "false")
         Config("BuildNum.txt", "1000")
-    End Sub
-
-    Public Sub Config(ByVal name As String, ByVal text As String)
-        File.WriteAllText(Path.Combine(Folder, "config", name), text)
     End Sub
 
     ''' <summary>Plugs the interface stand-in in on a scenario of tests/scenarios (its journal lands in the folder).</summary>

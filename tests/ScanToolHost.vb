@@ -144,6 +144,18 @@ Public Class ScanToolHost
         End If
     End Sub
 
+    ''' <summary>
+    ''' Takes the vehicle away from the open interface, then puts the one of this scenario behind it
+    ''' and waits until it is read as readType.
+    ''' </summary>
+    Public Shared Sub SwapVehicle(ByVal form As ScanTool.Form1, ByVal scenario As String, ByVal readType As String)
+        For Each vehicle In {"interface-only.scenario", scenario}
+            UseScenario(vehicle)
+            OnUi(Sub() FTD2XX_NET.InterfaceStandIn.ReloadScenario())
+            WaitUntil(Function() form.MPEM_last_read_type = If(vehicle = scenario, readType, "FirstTimeRun"), vehicle)
+        Next
+    End Sub
+
     ''' <summary>How many times the stand-in received this command (hex as the journal spaces it).</summary>
     Public Shared Function Sent(ByVal request As String) As Integer
         Return Journal().Split({vbLf}, StringSplitOptions.None).Count(Function(l) l.Contains(" " & request & " ->"))

@@ -53,11 +53,7 @@ Public Class VehicleDetectionTests
                               Assert.Equal("DLR001", form.Label_LastServicedBy.Text)
                           End Sub)
         ' Taken away, then a single-engine boat (application code 02): only its own rows.
-        For Each vehicle In {"interface-only.scenario", "dess-switched.scenario"}
-            ScanToolHost.UseScenario(vehicle)
-            ScanToolHost.OnUi(Sub() FTD2XX_NET.InterfaceStandIn.ReloadScenario())
-            ScanToolHost.WaitUntil(Function() form.MPEM_last_read_type = If(vehicle = "interface-only.scenario", "FirstTimeRun", "DESS"), vehicle)
-        Next
+        ScanToolHost.SwapVehicle(form, "dess-switched.scenario", "DESS")
         ScanToolHost.OnUi(Sub()
                               Assert.Equal("Last service date (YYMMDD)=|Serviced by=SHOP22|Service hours=0 Hours  0 Min|Rental hours=0 Hours  0 Min", Values(form.Settings))
                               Assert.Equal("SHOP22", form.Label_LastServicedBy.Text)

@@ -73,11 +73,7 @@ Public Class WriteTests
         Assert.Equal(If(unlimited Or listed, 0, 1), journal.Split({"F5 12"}, StringSplitOptions.None).Length - 1)
         ScanToolHost.OnUi(Sub() Assert.Equal(If(unlimited, {"N/A", "N/A"}, {If(listed, "1", "0"), "1"}), {form.TextBox_Vin_Limit.Text, form.TextBox_Vin_Used.Text}))
         If unlimited Or listed Then Return
-        For Each vehicle In {"interface-only.scenario", "is.scenario"}
-            ScanToolHost.UseScenario(vehicle)
-            ScanToolHost.OnUi(Sub() FTD2XX_NET.InterfaceStandIn.ReloadScenario())
-            ScanToolHost.WaitUntil(Function() form.MPEM_last_read_type = If(vehicle = "is.scenario", "500K", "FirstTimeRun"), vehicle)
-        Next
+        ScanToolHost.SwapVehicle(form, "is.scenario", "500K")
         Assert.DoesNotContain("F4 17", Write(form, Sub() Return))
         Assert.Contains("No VIN credits left", ScanToolHost.Messages)
     End Sub
