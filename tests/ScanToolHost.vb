@@ -94,17 +94,7 @@ Public Class ScanToolHost
         Answer("SplashScreen1", DialogResult.OK)
         If beforeStart IsNot Nothing Then beforeStart()
         Return OnUi(Function()
-                        For Each old As ScanTool.Form1 In Application.OpenForms.OfType(Of ScanTool.Form1).ToList()
-                            old.Timer_Hardware_Detection.Enabled = False
-                            old.Timer_MPEM_ECU_Detection.Enabled = False
-                            old.Timer_Data_Proc.Enabled = False
-                            old.Dispose()
-                        Next
-                        ScanTool.Evdarel_Hardware_Functions.USB_Close()
-                        For Each listener As TraceListener In Trace.Listeners.OfType(Of TextWriterTraceListener).ToList()
-                            Trace.Listeners.Remove(listener)
-                            listener.Dispose()
-                        Next
+                        EndProgram()
                         Dim app As New ScanTool.My.MyApplication()
                         Dim args As New ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)(New List(Of String)))
                         CallHidden(app, "OnStartup", args)
@@ -128,6 +118,26 @@ Public Class ScanToolHost
         WaitUntil(Function() form.ToolStripSplitButton2.Image Is form.Vehicle_Connected_Image, "the vehicle")
         Return form
     End Function
+
+    ' Ends the program of an earlier start as its process would: its forms (the main form and the
+    ' dialogs it made) are disposed here on the UI thread, not finalized once the display is gone.
+    Private Shared Sub EndProgram()
+        For Each old As ScanTool.Form1 In Application.OpenForms.OfType(Of ScanTool.Form1).ToList()
+            old.Timer_Hardware_Detection.Enabled = False
+            old.Timer_MPEM_ECU_Detection.Enabled = False
+            old.Timer_Data_Proc.Enabled = False
+        Next
+        Dim forms As Object = ScanTool.My.MyProject.Forms
+        For Each field As FieldInfo In forms.GetType().GetFields().Where(Function(f) GetType(Form).IsAssignableFrom(f.FieldType))
+            CType(field.GetValue(forms), Form)?.Dispose()
+            field.SetValue(forms, Nothing)
+        Next
+        ScanTool.Evdarel_Hardware_Functions.USB_Close()
+        For Each listener As TraceListener In Trace.Listeners.OfType(Of TextWriterTraceListener).ToList()
+            Trace.Listeners.Remove(listener)
+            listener.Dispose()
+        Next
+    End Sub
 
     Private Shared Sub CallHidden(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object)
         target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
@@ -194,6 +204,8 @@ Public Class ScanToolHost
         ui.SetApartmentState(ApartmentState.STA)
         ui.Start()
         ready.WaitOne()
+        ' The last program ends as the test run's domain unloads, while the UI thread still runs.
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() pump.BeginInvoke(New MethodInvoker(AddressOf EndProgram)).AsyncWaitHandle.WaitOne(10000)
     End Sub
 
     Private Shared Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
