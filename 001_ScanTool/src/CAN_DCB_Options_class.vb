@@ -50,8 +50,8 @@ Public Class CAN_DCB_Options_class
     Public Function Has_Installed(ByVal instsel As String) As Boolean
         ' The code is compared as text against each Case from the top, and the first match wins.
         ' Under Visual Basic's default binary string comparison, letter case must also match. This
-        ' matters because labels are written both as "068a0000" and "002A0500", so the stored code
-        ' text has to use the same case as its label here.
+        ' matters because labels with letters are written in upper case, as in "002A0500", so the
+        ' stored code text has to use the same case as its label here.
         Select Case Form1.m_Diagnosis_Code_Bytes
             ' An all-zero code returns False before any table is built, so every option reads as
             ' not installed. All three key buttons are hidden, and Get_Description returns the
@@ -235,11 +235,11 @@ Public Class CAN_DCB_Options_class
                 Dim DCB As New DCB_06860000
                 Return DCB.Installed(instsel)
                 'Escalade SO SC vats
-            Case "068a0000"
+            Case "068A0000"
                 Dim DCB As New DCB_068a0000
                 Return DCB.Installed(instsel)
                 'Escalade EXT vats
-            Case "068b0000"
+            Case "068B0000"
                 Dim DCB As New DCB_068b0000
                 Return DCB.Installed(instsel)
                 'Power steering level 1 theft Merged Casting plant for GMT800 trucks
