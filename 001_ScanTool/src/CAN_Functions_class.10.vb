@@ -78,7 +78,7 @@ Partial Public Class CAN_Functions_class
 
                 ' An all-F status counts as a failure even though the text box has already been
                 ' filled.
-                If hexstr = "FFFFFFFFFFFF" Then
+                If hexstr.Trim("F"c) = "" Then
                     Return True
                 End If
 
@@ -125,6 +125,7 @@ Partial Public Class CAN_Functions_class
         Dim data13 As String = ""
         Dim data14 As String = ""
         Dim data15 As String = ""
+        Dim statusstr As String = ""
         datatimeoutflag = Packet_Req("FB08", 29)
         timedout = real_time_bytes_waiting()
         ' The reads below total 7+3+4+6+4+6 = 30 bytes, with no trailing status.
@@ -153,7 +154,7 @@ Partial Public Class CAN_Functions_class
                 data8 = hexstr
                 hexstr = Chr(Val("&h" & MPI_Get(1, True)))
                 data9 = hexstr
-                hexstr = MPI_Get(4, True) 'get status
+                statusstr = MPI_Get(4, True) 'get status
 
                 hexstr = Chr(Val("&h" & MPI_Get(1, True)))
                 data10 = hexstr
@@ -169,7 +170,7 @@ Partial Public Class CAN_Functions_class
                 data15 = hexstr
                 Form1.TextBox_Cluster_BRP_Calibration_Number.Text = data1 & data2 & data3 & data4 & data5 & data6 & data7 & data8 & data9 & data10 & data11 & data12 & data13 & data14 & data15
 
-                If hexstr = "FFFFFFFFFFFF" Then
+                If statusstr.Trim("F"c) = "" Then
                     Return True
                 End If
             Else
@@ -207,6 +208,7 @@ Partial Public Class CAN_Functions_class
         Dim data7 As String = ""
         Dim data8 As String = ""
         Dim data9 As String = ""
+        Dim statusstr As String = ""
         datatimeoutflag = Packet_Req("FB06", 19)
         timedout = real_time_bytes_waiting()
         ' The reads below total 7+3+4+6 = 20 bytes, so more than 19 must be waiting.
@@ -221,7 +223,7 @@ Partial Public Class CAN_Functions_class
                 data2 = hexstr
                 hexstr = Chr(Val("&h" & MPI_Get(1, True)))
                 data3 = hexstr
-                hexstr = MPI_Get(4, True) 'get status
+                statusstr = MPI_Get(4, True) 'get status
 
                 hexstr = Chr(Val("&h" & MPI_Get(1, True)))
                 data4 = hexstr
@@ -238,7 +240,7 @@ Partial Public Class CAN_Functions_class
 
                 Form1.TextBox_Cluster_Supplier_Software_Number.Text = data1 & data2 & data3 & data4 & data5 & data6 & data7 & data8 & data9
 
-                If hexstr = "FFFFFFFFFFFF" Then
+                If statusstr.Trim("F"c) = "" Then
                     Return True
                 End If
             Else
@@ -297,7 +299,7 @@ Partial Public Class CAN_Functions_class
                 hexstr = MPI_Get(3, True) 'get status
                 Form1.TextBox_Cluster_Code_Modification_Fingerprint.Text = data1 & "/" & data2 & "/" & data3 & " " & data4 & data5 & data6
 
-                If hexstr = "FFFFFFFFFFFF" Then
+                If hexstr.Trim("F"c) = "" Then
                     Return True
                 End If
             Else
@@ -346,7 +348,7 @@ Partial Public Class CAN_Functions_class
                 ' separators and no character conversion.
                 Form1.TextBox_Cluster_Delivery_Date.Text = "20" & data1 & data2 & data3
 
-                If hexstr = "FFFFFFFFFFFF" Then
+                If hexstr.Trim("F"c) = "" Then
                     Return True
                 End If
             Else
@@ -392,7 +394,7 @@ Partial Public Class CAN_Functions_class
                 ' Stored on the form as a number instead of in a text box. It is set before the
                 ' all-F status check, so it is updated even when that check fails.
                 Form1.Cluster_Language = data1
-                If hexstr = "FFFFFFFFFFFF" Then
+                If hexstr.Trim("F"c) = "" Then
                     Return True
                 End If
             Else
