@@ -47,7 +47,7 @@ Partial Public Class CAN_Functions_class
                     Form1.ComboBox_CAN_Cluster_Units.SelectedIndex = 0
                 End If
 
-                If Test = "FFFFFFFFFFFF" Then Return (True)
+                If Test.Trim("F"c) = "" Then Return (True)
             Else
                 Trace.WriteLine("Bad Data read data out of order")
                 Trace.Flush()
@@ -93,7 +93,7 @@ Partial Public Class CAN_Functions_class
                     Form1.ComboBox_CAN_Cluster_Compass_Pitch.SelectedIndex = 1
                 End If
 
-                If Test = "FFFFFFFFFFFF" Then Return (True)
+                If Test.Trim("F"c) = "" Then Return (True)
             Else
                 Trace.WriteLine("Bad Data read data out of order")
                 Trace.Flush()
@@ -138,7 +138,7 @@ Partial Public Class CAN_Functions_class
                     Form1.ComboBox_CAN_Cluster_Model_Year.SelectedIndex = 1
                 End If
 
-                If Test = "FFFFFFFFFFFF" Then Return (True)
+                If Test.Trim("F"c) = "" Then Return (True)
             Else
                 Trace.WriteLine("Bad Data read data out of order")
                 Trace.Flush()
@@ -181,7 +181,7 @@ Partial Public Class CAN_Functions_class
                 Form1.cluster_super_charger_hours(0) = temp_byte_1
                 Form1.cluster_super_charger_hours(1) = temp_byte_2
                 Form1.cluster_super_charger_hours(2) = 0
-                If Test = "FFFFFFFFFFFF" Then Return (True)
+                If Test.Trim("F"c) = "" Then Return (True)
             Else
                 Trace.WriteLine("Bad Data read data out of order")
                 Trace.Flush()
@@ -221,7 +221,7 @@ Partial Public Class CAN_Functions_class
                 Form1.cluster_hours(0) = temp_byte_1
                 Form1.cluster_hours(1) = temp_byte_2
                 Form1.cluster_hours(2) = 0
-                If Test = "FFFFFFFFFFFF" Then Return (True)
+                If Test.Trim("F"c) = "" Then Return (True)
             Else
                 Trace.WriteLine("Bad Data read data out of order")
                 Trace.Flush()
@@ -263,7 +263,7 @@ Partial Public Class CAN_Functions_class
                 data = data & MPI_Get(2, True)
                 Temp_data = MPI_Get(4, True)
                 Form1.TextBox_Cluster_Security_Encoding.Text = data
-                If Temp_data = "FFFFFFFFFFFF" Then Return (True)
+                If Temp_data.Trim("F"c) = "" Then Return (True)
             Else
                 Trace.WriteLine("Bad Data read data out of order")
                 Trace.Flush()
@@ -313,7 +313,7 @@ Partial Public Class CAN_Functions_class
                 temp_data_4 = Chr(Val("&h" & MPI_Get(1, True)))
                 temp_data = MPI_Get(4, True)
                 Form1.TextBox_MPEM_Control_Number.Text = data & temp_data_1 & temp_data_2 & temp_data_3 & temp_data_4
-                If temp_data = "FFFFFFFFFFFF" Then Return (True)
+                If temp_data.Trim("F"c) = "" Then Return (True)
             Else
                 Trace.WriteLine("Bad Data read data out of order")
                 Trace.Flush()
@@ -336,8 +336,8 @@ Partial Public Class CAN_Functions_class
         Form1.ToolStripStatusLabel2.Text = ml_string(539, "Loading MPEM faults")
         Form1.Update()
 
-        ' MPI_ERROR is never reassigned in this function, so the success path and the Catch both
-        ' return False.
+        ' MPI_ERROR is never reassigned in this function, so the success path returns False and
+        ' the Catch returns True.
         Dim MPI_ERROR As Boolean = False
 
         Dim Looper As Integer
@@ -412,7 +412,7 @@ Partial Public Class CAN_Functions_class
             Return (MPI_ERROR)
         Catch ex As Exception
             Trace.WriteLine("Fault Loading MPEM Code has had an error: " & ex.Message)
-            Return (MPI_ERROR)
+            Return (True)
         End Try
 
     End Function   'CAN_Fault_Function
