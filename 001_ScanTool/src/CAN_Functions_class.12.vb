@@ -223,6 +223,10 @@ Partial Public Class CAN_Functions_class
         Form1.CAN_MPEM_Has_Lake_Temp = False
         Form1.CAN_MPEM_Has_Exterior_Temp = False
         Form1.CAN_MPEM_Has_VTS = False
+        Form1.CAN_MPEM_Has_Compass = False
+        Form1.CAN_MPEM_Has_Bilge_Pump = False
+        Form1.CAN_MPEM_Has_Depth_Sounder = False
+        Form1.CAN_MPEM_Has_SpareOutput = False
 
         ' Start Reading valid Data
         Bad_Data_Flag = CBool(Packet_Req("FA09", 0))
@@ -392,7 +396,7 @@ Partial Public Class CAN_Functions_class
                 ' The text boxes are filled before this test, so an all-F response still shows on
                 ' screen while the function reports failure. Only the last chunk read, after the
                 ' checksum skip, is compared.
-                If temp_string = "FFFFFFFFFFFF" Then Return True
+                If temp_string.Trim("F"c) = "" Then Return True
             Else
                 Trace.WriteLine("Bad Data read data out of order")
                 Trace.Flush()
