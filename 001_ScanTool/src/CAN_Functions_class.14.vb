@@ -44,7 +44,7 @@ Partial Public Class CAN_Functions_class
             ' Each further packet is a 4-byte header plus 6 data bytes, stored downward. With
             ' exactly 810 bytes waiting, the 80 further packets move buffer_pointer from 480 down
             ' to 0.
-            While (cnt > 9)
+            While (cnt > 9 AndAlso buffer_pointer > 0)
                 Trace.WriteLine("More Data Packets")
                 print_line = MPI_Get(4, True)
 
@@ -214,10 +214,10 @@ Partial Public Class CAN_Functions_class
         Dim model2 As String
         Dim model3 As String
         Dim model4 As String
-        model1 = Hex(Form1.Can_Model_Buffer(0)).ToString
-        model2 = Hex(Form1.Can_Model_Buffer(1)).ToString
-        model3 = Hex(Form1.Can_Model_Buffer(2)).ToString
-        model4 = Hex(Form1.Can_Model_Buffer(3)).ToString
+        model1 = Hex(Form1.Can_Model_Buffer(0)).PadLeft(2, "0"c)
+        model2 = Hex(Form1.Can_Model_Buffer(1)).PadLeft(2, "0"c)
+        model3 = Hex(Form1.Can_Model_Buffer(2)).PadLeft(2, "0"c)
+        model4 = Hex(Form1.Can_Model_Buffer(3)).PadLeft(2, "0"c)
         MPI_Send("E1 03" + model1 + model2 + model3 + model4, False)
     End Sub
     Sub ETEC_Write_Engine()
@@ -408,10 +408,10 @@ Partial Public Class CAN_Functions_class
         Dim model2 As String
         Dim model3 As String
         Dim model4 As String
-        model1 = Hex(Form1.Can_Model_Buffer(0)).ToString
-        model2 = Hex(Form1.Can_Model_Buffer(1)).ToString
-        model3 = Hex(Form1.Can_Model_Buffer(2)).ToString
-        model4 = Hex(Form1.Can_Model_Buffer(3)).ToString
+        model1 = Hex(Form1.Can_Model_Buffer(0)).PadLeft(2, "0"c)
+        model2 = Hex(Form1.Can_Model_Buffer(1)).PadLeft(2, "0"c)
+        model3 = Hex(Form1.Can_Model_Buffer(2)).PadLeft(2, "0"c)
+        model4 = Hex(Form1.Can_Model_Buffer(3)).PadLeft(2, "0"c)
         MPI_Send("F8 07" + model1 + model2 + model3 + model4, False)
     End Sub
     Sub Write_Delivery_Date()
