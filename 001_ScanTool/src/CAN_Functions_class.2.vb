@@ -193,7 +193,7 @@ Partial Public Class CAN_Functions_class
             Case "Can_load_ECM_Runtime_History"
                 Result = Can_load_ECM_Runtime_History()
             Case "Can_load_ECM_Runtime_Profile_History_ETEC"
-                Can_load_ECM_Runtime_Profile_History_ETEC()
+                Result = Can_load_ECM_Runtime_Profile_History_ETEC()
             Case "Can_load_ECM_Runtime_Profile_History"
                 Result = Can_load_ECM_Runtime_Profile_History()
 
@@ -298,7 +298,7 @@ Partial Public Class CAN_Functions_class
         End Select
 
         stopWatch.Stop()
-        Trace.WriteLine("Ending StopWatch: Result = " & stopWatch.Elapsed.Milliseconds.ToString & " Milliseconds to complete")
+        Trace.WriteLine("Ending StopWatch: Result = " & stopWatch.ElapsedMilliseconds.ToString & " Milliseconds to complete")
 
         ' Result is Boolean, so comparing it with 0 treats only False as failure.
         If Result = 0 Then 'false is 0 true is -1
