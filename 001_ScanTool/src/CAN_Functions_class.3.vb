@@ -163,7 +163,7 @@ Partial Public Class CAN_Functions_class
 
 
 
-        Return False
+        Return ReturnCode
     End Function
 
     Private Function Can_load_History_ETEC()
