@@ -384,16 +384,16 @@ Partial Public Class CAN_Functions_class
                 ' The four date items are read before the all-F check, so on that early return
                 ' they have already been taken from the buffer.
                 ECM_id_word = MPI_Get(6, True)
-                ECM_last_service_date1 = MPI_Get(1, True)
-                ECM_last_service_date2 = MPI_Get(1, True)
-                ECM_last_service_date3 = MPI_Get(1, True)
+                ECM_last_service_date1 = MPI_Get(1, True).PadLeft(2, "0"c)
+                ECM_last_service_date2 = MPI_Get(1, True).PadLeft(2, "0"c)
+                ECM_last_service_date3 = MPI_Get(1, True).PadLeft(2, "0"c)
                 ECM_last_service_date4 = MPI_Get(1, True)
                 If ECM_id_word = "FFFFFFFFFFFF" Then
                     Return (True)
                 End If
                 ' Each of the first three items is split into its two characters and stored as
-                ' character codes, so "0C" gives 48 and 67. Every item must have at least two
-                ' characters, or Substring throws ArgumentOutOfRangeException.
+                ' character codes, so "0C" gives 48 and 67. A single-digit item is padded with a
+                ' leading 0 when read, so "C" is stored as "0C".
                 Form1.MPEM(106) = Asc(ECM_last_service_date1.Substring(0, 1))
                 Form1.MPEM(107) = Asc(ECM_last_service_date1.Substring(1, 1))
                 Form1.MPEM(108) = Asc(ECM_last_service_date2.Substring(0, 1))
@@ -430,9 +430,9 @@ Partial Public Class CAN_Functions_class
         If Bytes_ready > 9 Then
             If Timeout_flag = False Then
                 ECM_id_word = MPI_Get(6, True)
-                ECM_last_service_date1 = MPI_Get(1, True)
-                ECM_last_service_date2 = MPI_Get(1, True)
-                ECM_last_service_date3 = MPI_Get(1, True)
+                ECM_last_service_date1 = MPI_Get(1, True).PadLeft(2, "0"c)
+                ECM_last_service_date2 = MPI_Get(1, True).PadLeft(2, "0"c)
+                ECM_last_service_date3 = MPI_Get(1, True).PadLeft(2, "0"c)
                 ECM_last_service_date4 = MPI_Get(1, True)
                 If ECM_id_word = "FFFFFFFFFFFF" Then
                     Return (True)
