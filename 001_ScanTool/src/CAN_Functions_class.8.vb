@@ -116,7 +116,7 @@ FAULT_PACKET:
 
             If pkt_length = 3 Then '
                 fault_response = MPI_Get(9, True)
-                trigger = MPI_Get(1, True)
+                trigger = Val("&h" & MPI_Get(1, True))
                 If trigger = 5 Then ' is there a fault to follow?
                     fault_response = MPI_Get(1, True)
 
@@ -280,7 +280,10 @@ FAULT_PACKET:
                         If Len(data) = 1 Then
                             data = "0" & data
                         End If
+                        CAN_Buffer_Cleaner()
+                        USB_Buffer_Cleaner()
                         MPI_Send("FEE9071001" & data, False)
+                        timeout = 0
                         Response = False
                         While Response = False
                             timeout = timeout + 1
@@ -365,7 +368,8 @@ FAULT_PACKET:
 
 
                         ' this is long as hell if this fails
-                        MPI_Send("FE20" & data, False)
+                        MPI_Send("FE20" & Hex(i).PadLeft(2, "0"c), False)
+                        timeout = 0
 
                         Response = False
                         While Response = False
@@ -444,6 +448,7 @@ FAULT_PACKET:
                         End If
 
                         MPI_Send("FE22" & data1 + data2, False)
+                        timeout = 0
 
                         Response = False
                         While Response = False
@@ -505,7 +510,8 @@ FAULT_PACKET:
 
 
                         ' this is long as hell if this fails
-                        MPI_Send("FE21" & data, False)
+                        MPI_Send("FE21" & Hex(i).PadLeft(2, "0"c), False)
+                        timeout = 0
                         Response = False
                         While Response = False
                             timeout = timeout + 1
@@ -547,11 +553,11 @@ FAULT_PACKET:
 
             Return LocalResponse
         Catch ex As Exception
-            ' Any exception, including a row index past the table, is only traced. Rows already
-            ' written and faults_count stay as they are, and the status bar keeps its progress
-            ' text.
+            ' Any exception, including a row index past the table, is traced and reported as a failed
+            ' read. Rows already written and faults_count stay as they are, and the status bar keeps its
+            ' progress text.
             Trace.WriteLine("Fault Loading ECM Code has had an error: " & ex.Message)
-            Return LocalResponse
+            Return True
         End Try
     End Function
 
