@@ -73,7 +73,7 @@ Partial Public Class CAN_Functions_class
             'There must be logic here to tell if ther eis byte0 value in the string
             If tg = 3 Then
                 Datacheck = MPI_Get(9, True)
-                th = MPI_Get(1, True)
+                th = Val("&h" & MPI_Get(1, True))
                 If th = 5 Then
                     Datacheck = MPI_Get(1, True)
                 Else
@@ -155,7 +155,11 @@ Partial Public Class CAN_Functions_class
 
                         For iii = 0 To 2
 
-                            Form1.ECU_MPEM_Faults(Form1.faults_count, iii) = MPI_Get_Byte()
+                            byte0 = MPI_Get_Byte()
+                            Form1.ECU_MPEM_Faults(Form1.faults_count, iii) = byte0
+                            If iii = 2 And ((byte0 And &H60) = &H60) Then
+                                t_mil += 1
+                            End If
                         Next
                         If pktid = "0710" Then
                             Form1.ECU_MPEM_Faults(Form1.faults_count, 54) = 1
@@ -181,13 +185,16 @@ Partial Public Class CAN_Functions_class
                     End If
                     ' One extended-data request goes out per counted fault, with the index written
                     ' as two hex digits. For example, m=10 gives "FEEA0710010A".
-                    For m = 0 To (t_mil - 1) Step 1
+                    For m = 0 To (Math.Min(t_mil, get_feature_data_count) - 1) Step 1
                         tempstr = Hex(m).ToString
                         If Len(tempstr) = 1 Then
                             tempstr = "0" & tempstr
                         End If
+                        CAN_Buffer_Cleaner()
+                        USB_Buffer_Cleaner()
                         MPI_Send("FEEA071001" & tempstr, False)
                         done = False
+                        index = 0
                         While done = False
                             index += 1
                             If index = 15000 Then
@@ -241,7 +248,7 @@ Partial Public Class CAN_Functions_class
         Catch ex As Exception
             Trace.WriteLine("Fault Loading ECM Code has had an error: " & ex.Message)
 
-            Can_load_ECM_Faults_2_ETEC = result
+            Can_load_ECM_Faults_2_ETEC = True
         End Try
     End Function
     ''' <summary>
@@ -285,7 +292,7 @@ Partial Public Class CAN_Functions_class
         illegal_flag = CBool(Packet_Req("FB01", (40 + 19)))
         datacount = real_time_bytes_waiting()
         ' These loaders return False only after a complete read. Too few bytes, a timeout, or a
-        ' trailer matching "FFFFFFFFFFFF" all give True.
+        ' trailer made only of FF bytes all give True.
         If datacount > 59 Then
             If illegal_flag = False Then
 
@@ -300,7 +307,7 @@ Partial Public Class CAN_Functions_class
                 Form1.CAN_Cluster_Diagnosis_Code_Bytes = Datacheck
                 Form1.TextBox_Cluster_Diagnosis_Code_Bytes.Text = Datacheck
                 Trace.WriteLine("Cluster Diagnosis Code Bytes = " & Datacheck)
-                If (gooddata = "FFFFFFFFFFFF") Then
+                If (gooddata.Trim("F"c) = "") Then
                     Return True
                 End If
             Else
@@ -352,7 +359,7 @@ Partial Public Class CAN_Functions_class
                 re9 = Chr(Val("&h" & MPI_Get(1, True)))
                 gooddata = MPI_Get(10, True)
                 Form1.TextBox_Cluster_BRP_Part_Number.Text = (re1 & re2 & re3 & re4 & re5 & re6 & re7 & re8 & re9)
-                If (gooddata = "FFFFFFFFFFFF") Then
+                If (gooddata.Trim("F"c) = "") Then
                     Return True
                 End If
             Else
@@ -402,7 +409,7 @@ Partial Public Class CAN_Functions_class
                 re8 = Chr(Val("&h" & MPI_Get(1, True)))
                 re9 = Chr(Val("&h" & MPI_Get(1, True)))
                 Form1.TextBox_Cluster_Supplier_Part_Number.Text = (re1 & re2 & re3 & re4 & re5 & re6 & re7 & re8 & re9)
-                If (gooddata = "FFFFFFFFFFFF") Then
+                If (gooddata.Trim("F"c) = "") Then
                     Return True
                 End If
             Else
