@@ -644,7 +644,7 @@ Public Class CAN_Monitor_class
             Data_Raw_4 = Val("&h" & MPI_Get(1, True)) '  get radar speed (in MPH!)
             Data_Raw_2 = MPI_Get(5, True) '  second to last bytes are Suspension Rate #1
             Data_Raw_6 = Val("&h" & MPI_Get(1, True)) '  Suspension Rate #2
-            Data_Raw_2 = MPI_Get(4, True)
+            Data_Raw_2 = MPI_Get(44, True)
 
 
             '*****************
@@ -1181,11 +1181,16 @@ Public Class CAN_Monitor_class
                 Form1.Base_TPS_Gauge.Visible = True
                 Trace.WriteLine("Monitor-Reading TPS Position")
                 result = CAN_Functions.Packet_Req("F4DE", 0)
-                Data_Raw_2 = Val("&h" & MPI_Get(1, True))
-                ' One byte in half steps. Example: 0xC8 = 200 gives 100.
-                Data_Conv_TPS_2 = Data_Raw_2 * 0.5
-                Form1.Data_TPS = Data_Conv_TPS_2 'output value
-                Form1.Label_CAN_TPS.Text = "Throttle Opening: " & Data_Conv_TPS_2
+                If result = False Then
+                    Data_Raw_2 = Val("&h" & MPI_Get(1, True))
+                    ' One byte in half steps. Example: 0xC8 = 200 gives 100.
+                    Data_Conv_TPS_2 = Data_Raw_2 * 0.5
+                    Form1.Data_TPS = Data_Conv_TPS_2 'output value
+                    Form1.Label_CAN_TPS.Text = "Throttle Opening: " & Data_Conv_TPS_2
+                Else
+                    Trace.WriteLine("Bad Data read")
+                    Trace.Flush()
+                End If
             Else
                 Trace.WriteLine("Monitor TPS Position Disabled")
                 Form1.Base_TPS_Gauge.Visible = False
