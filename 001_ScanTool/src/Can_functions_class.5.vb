@@ -367,7 +367,7 @@ Partial Public Class CAN_Functions_class
         If t > 9 Then
             kk = Evdarel_Hardware_Functions.MPI_Get(6, True)
 
-            If kk = "FFFFFFFFFFFFFF" Then
+            If kk = "FFFFFFFFFFFF" Then
                 Return True
             End If
 
