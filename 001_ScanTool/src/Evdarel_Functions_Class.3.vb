@@ -403,9 +403,9 @@ Partial Public Class Evdarel_Functions_Class
                 ' Only the first argument is checked; any later arguments are ignored.
                 If UCase(parameters(1)) = "BETA" Or UCase(parameters(1)) = "-BETA" Then
                     Form1.Beta = True
+                    MsgBox("Beta Mode")
                 End If
                 Trace.WriteLine(UCase(parameters(1)))
-                MsgBox("Beta Mode")
             Catch ex As Exception
                 Form1.Beta = False
             End Try
@@ -420,7 +420,7 @@ Partial Public Class Evdarel_Functions_Class
         If Form1.Beta = True Then
 
             If Not System.IO.File.Exists("./config/Mode.txt") Then
-                System.IO.File.Create("./config/Mode.txt")
+                System.IO.File.Create("./config/Mode.txt").Close()
 
             End If
 
