@@ -378,40 +378,43 @@ Err_Handler:
         End Try
 
         Dim fileSize As Long = HttpWResp.ContentLength
-        Dim streamWriter As New FileStream(whereToSave, FileMode.Create)
+        Using HttpWResp
+            Using streamWriter As New FileStream(whereToSave, FileMode.Create)
 
-        Dim sw As New Stopwatch
-        Dim downloadSpeed As Double = -1
-        Dim iterations As Int32 = 0
-        Dim bytesReceived As Int32
+                Dim sw As New Stopwatch
+                Dim downloadSpeed As Double = -1
+                Dim iterations As Int32 = 0
+                Dim bytesReceived As Int32
 
-        Do
-            sw.Start()
-            Dim readBuffer(4095) As Byte
+                Do
+                    sw.Start()
+                    Dim readBuffer(4095) As Byte
 
-            Dim bytesRead As Int32 = HttpWResp.GetResponseStream().Read(readBuffer, 0, 4096)
-            bytesReceived += bytesRead
-            Dim pct As Int16 = CShort((bytesReceived * 100) / fileSize)
+                    Dim bytesRead As Int32 = HttpWResp.GetResponseStream().Read(readBuffer, 0, 4096)
+                    bytesReceived += bytesRead
+                    Dim pct As Int16 = CShort((bytesReceived * 100) / fileSize)
 
-            If bytesRead = 0 Then
+                    If bytesRead = 0 Then
 
-                Exit Do
-            End If
-            streamWriter.Write(readBuffer, 0, bytesRead)
+                        Exit Do
+                    End If
+                    streamWriter.Write(readBuffer, 0, bytesRead)
 
-            sw.Stop()
-            iterations += 1
+                    sw.Stop()
+                    iterations += 1
 
-            If iterations >= 5 Then
-                downloadSpeed = (1024 * 20) / (sw.ElapsedMilliseconds / 1000)
-                sw.Reset()
-                iterations = 0
-                Form1.Update()
-            End If
+                    If iterations >= 5 Then
+                        downloadSpeed = (1024 * 20) / (sw.ElapsedMilliseconds / 1000)
+                        sw.Reset()
+                        iterations = 0
+                        Form1.Update()
+                    End If
 
-        Loop
-        HttpWResp.GetResponseStream().Close()
-        streamWriter.Close()
+                Loop
+                HttpWResp.GetResponseStream().Close()
+                streamWriter.Close()
+            End Using
+        End Using
         Return True
     End Function
 
