@@ -214,6 +214,8 @@ Partial Public Class Evdarel_Functions_Class
                 If Form1.Cluster_Language = 1 Then Form1.ComboBox_CAN_Cluster_Langauge.SelectedIndex = 1
                 If Form1.Cluster_Language = 2 Then Form1.ComboBox_CAN_Cluster_Langauge.SelectedIndex = 2
             ElseIf CAN_DCB_Cluster_Options.Has_Installed("6-Language") Then
+                Form1.ComboBox_CAN_Cluster_Langauge.Visible = True
+                Form1.Label_Cluster_Langauge.Visible = True
                 Form1.ComboBox_CAN_Cluster_Langauge.Items.Clear()
                 Form1.ComboBox_CAN_Cluster_Langauge.Items.Add("English")
                 Form1.ComboBox_CAN_Cluster_Langauge.Items.Add("French")
