@@ -26,8 +26,8 @@ Public Class ReportTests
                               Dim rows = DirectCast(report.Table1.DataSource, DataTable).Rows
                               Assert.Equal(121, rows.Count)
                               Assert.Equal("60|N/A|N/A|N/A|N/A||", String.Join("|", rows(0).ItemArray))
-                              Assert.Equal(".5|2560|19.8°|176°F|14.5 PSI||", String.Join("|", rows(119).ItemArray))
-                              Assert.Equal("|3200|N/A|194°F|14.4 PSI||", String.Join("|", rows(120).ItemArray))
+                              Assert.Equal("0.5|2560|19.8°|176°F|14.5 PSI||", String.Join("|", rows(119).ItemArray))
+                              Assert.Equal("0|3200|N/A|194°F|14.4 PSI||", String.Join("|", rows(120).ItemArray))
                               Assert.Equal({True, False}, {report.Panel4.Style.Visible, report.Panel5.Style.Visible})
                               form.TextBox_report_logo_path_and_name.Text = logo & ".missing"
                               report = New ScanTool.Report1

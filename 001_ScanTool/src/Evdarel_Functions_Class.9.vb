@@ -148,7 +148,7 @@ Partial Public Class Evdarel_Functions_Class
 
         Next
         For i = 0 To 119
-            Form1.DataGridView_History.Rows(i).Cells(0).Value = (Format(i * 0.5, "#.##")) 'T
+            Form1.DataGridView_History.Rows(i).Cells(0).Value = (Format(i * 0.5, "0.##")) 'T
             ' array_counter starts at -1, so row i reads bytes 4*i to 4*i+3. The 120 rows use
             ' indices 0 to 479 of ETEC_60Sec_History.
             array_counter = array_counter + 1
@@ -210,7 +210,7 @@ Partial Public Class Evdarel_Functions_Class
             i = i + 3
             ' The grid is not cleared or extended here, so it must already have at least 121 rows
             ' and 5 columns. Time counts down from 60 to 0 in half-second steps.
-            Form1.DataGridView_History.Rows(array_counter).Cells(0).Value = (Format(timecounter, "#.##"))
+            Form1.DataGridView_History.Rows(array_counter).Cells(0).Value = (Format(timecounter, "0.##"))
             If Val(Temp.ToString) <> 0 Then
                 ' Scale is byte * 64, so 50 gives 3200.
                 Form1.DataGridView_History.Rows(array_counter).Cells(1).Value = (Val((Val(Temp.ToString) * 0.64) * 100).ToString)
@@ -239,8 +239,8 @@ Partial Public Class Evdarel_Functions_Class
                     ' kPa / 6.895 gives PSI to one decimal. A whole result gets ".0" added, so 69
                     ' kPa shows "10.0 PSI".
                     Dim sValue As String = Math.Round((Val(Val(KPa.ToString) / 6.895)), 1).ToString
-                    If InStr(sValue, ".") = 0 Then
-                        sValue = sValue & ".0"
+                    If InStr(sValue, ".") = 0 And InStr(sValue, ",") = 0 Then
+                        sValue = sValue & System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator & "0"
                     End If
                     Form1.DataGridView_History.Rows(array_counter).Cells(4).Value = (sValue & " PSI")
                 End If
@@ -268,7 +268,7 @@ Partial Public Class Evdarel_Functions_Class
         For i = 0 To 119
             ' Row 0 is labelled 59.5 and row 119 is labelled 0. They pair with the first and last
             ' byte of each block below.
-            Form1.DataGridView_History.Rows(0 + i).Cells(0).Value = (Format(timecounter, "#.##"))
+            Form1.DataGridView_History.Rows(0 + i).Cells(0).Value = (Format(timecounter, "0.##"))
             timecounter = timecounter - 0.5
             array_counter = array_counter + 1
         Next
@@ -309,8 +309,8 @@ Partial Public Class Evdarel_Functions_Class
                     Form1.DataGridView_History.Rows(counter).Cells(4).Value = (Form1.ECM_History(i).ToString & " KPA")
                 Else
                     Dim sValue As String = Math.Round((Val(Val(Form1.ECM_History(i).ToString) / 6.895)), 1).ToString
-                    If InStr(sValue, ".") = 0 Then
-                        sValue = sValue & ".0"
+                    If InStr(sValue, ".") = 0 And InStr(sValue, ",") = 0 Then
+                        sValue = sValue & System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator & "0"
                     End If
                     Form1.DataGridView_History.Rows(counter).Cells(4).Value = (sValue & " PSI")
                 End If
