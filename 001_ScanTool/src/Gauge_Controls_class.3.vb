@@ -171,16 +171,16 @@ Partial Public Class Gauge_Controls_class
             CircularScalebar.Range(3).Opaque = 255
 
         Else
-            ' The scale for pounds per square inch runs from 0 to 150. Band thresholds use the
-            ' same numbers as the metric branch.
-            CircularScalebar.EndValue = 150
+            ' The scale end and band thresholds for pounds per square inch are the metric values
+            ' divided by 6.895.
+            CircularScalebar.EndValue = 120 / 6.895
 
             CircularScalebar.Range(0).RangePosition = NextUI.Component.RangeBase.Position.Inside
             CircularScalebar.Range(0).OffsetFromScale = 1
             CircularScalebar.Range(0).StartWidth = 3
             CircularScalebar.Range(0).EndWidth = 3
             CircularScalebar.Range(0).StartValue = 0
-            CircularScalebar.Range(0).EndValue = 6
+            CircularScalebar.Range(0).EndValue = 6 / 6.895
             CircularScalebar.Range(0).FillColor = Color.Red
             CircularScalebar.Range(0).EnableGradient = False
             CircularScalebar.Range(0).Opaque = 255
@@ -189,7 +189,7 @@ Partial Public Class Gauge_Controls_class
             CircularScalebar.Range(1).OffsetFromScale = 1
             CircularScalebar.Range(1).StartWidth = 3
             CircularScalebar.Range(1).EndWidth = 3
-            CircularScalebar.Range(1).StartValue = 6
+            CircularScalebar.Range(1).StartValue = 6 / 6.895
             CircularScalebar.Range(1).EndValue = CircularScalebar.EndValue
             CircularScalebar.Range(1).FillColor = System.Drawing.ColorTranslator.FromHtml("#00FF66")
             CircularScalebar.Range(1).EnableGradient = False
@@ -200,7 +200,7 @@ Partial Public Class Gauge_Controls_class
             CircularScalebar.Range(2).StartWidth = 3
             CircularScalebar.Range(2).EndWidth = 3
             CircularScalebar.Range(2).StartValue = 0
-            CircularScalebar.Range(2).EndValue = 30
+            CircularScalebar.Range(2).EndValue = 30 / 6.895
             CircularScalebar.Range(2).FillColor = Color.Red
             CircularScalebar.Range(2).EnableGradient = False
             CircularScalebar.Range(2).Opaque = 255
@@ -209,7 +209,7 @@ Partial Public Class Gauge_Controls_class
             CircularScalebar.Range(3).OffsetFromScale = 5
             CircularScalebar.Range(3).StartWidth = 3
             CircularScalebar.Range(3).EndWidth = 3
-            CircularScalebar.Range(3).StartValue = 30
+            CircularScalebar.Range(3).StartValue = 30 / 6.895
             CircularScalebar.Range(3).EndValue = CircularScalebar.EndValue
             CircularScalebar.Range(3).FillColor = System.Drawing.ColorTranslator.FromHtml("#00FF66")
             CircularScalebar.Range(3).EnableGradient = False
@@ -232,7 +232,7 @@ Partial Public Class Gauge_Controls_class
         Else
             ' Dividing by 6.895 converts kPa to pounds per square inch, rounded to one decimal.
             ' For example, 100 / 6.895 = 14.503, which becomes "14.5".
-            Dim tempvalue As String = Math.Round(Val(Val(Val2) / 6.895), 1).ToString
+            Dim tempvalue As String = Math.Round(Val(Val(Val2) / 6.895), 1).ToString(System.Globalization.CultureInfo.InvariantCulture)
             ' A result that rounds to a whole number has no decimal point, so ".0" is appended.
             ' For example, 206.85 / 6.895 = 30.0 gives "30", which becomes "30.0".
             If InStr(tempvalue, ".") = 0 Then tempvalue = tempvalue & ".0"
