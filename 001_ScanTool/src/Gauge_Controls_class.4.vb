@@ -220,12 +220,12 @@ Partial Public Class Gauge_Controls_class
         Else
             ' kPa to psi: 101 / 6.895 = 14.648..., which rounds to 14.6. Math.Round rounds halves
             ' to even here, so 14.65 gives 14.6.
-            Dim n As String = (Math.Round(Val(Val(Val2) / 6.895), 1)).ToString
+            Dim n As String = (Math.Round(Val(Val(Val2) / 6.895), 1)).ToString(System.Globalization.CultureInfo.InvariantCulture)
             ' A whole result such as 15 has no decimal point in its text, so ".0" is appended to
             ' n.
             If InStr(n, ".") = 0 Then n = n & ".0"
             Atmospheric_Pressure_Gauge_sc_pointer.Value = Val(n)
-            Atmospheric_Pressure_Gauge_number_frame.Indicator.DisplayValue = CStr(Val(n))
+            Atmospheric_Pressure_Gauge_number_frame.Indicator.DisplayValue = n
         End If
 
 
