@@ -112,6 +112,7 @@ Partial Public Class Gauge_Controls_class
             If (val = 255) Then
                 val = 0
             End If
+            val = val - 60  ' offset
 
             Lake_Temp_sc_pointer.Value = val
             Lake_Temp_square_frame2.Indicator.DisplayValue = CStr(val)
