@@ -25,23 +25,23 @@ Public Class MPEM_H4
                     Return False
 
                 Case "Label Portside"
-                    Return False
+                    Return True
                 Case "Label Starboard format"
-                    Return False
+                    Return True
                 Case "Label Starboard Hours"
-                    Return False
+                    Return True
                 Case "Label Starboard Date"
-                    Return False
+                    Return True
                 Case "MPEM Starboard Date"
-                    Return False
+                    Return True
                 Case "MPEM Starboard Hours"
-                    Return False
+                    Return True
                 Case "Button Reset Starboard"
-                    Return False
+                    Return True
                 Case "Label Portside format"
-                    Return False
+                    Return True
                 Case "Label Starboard format"
-                    Return False
+                    Return True
 
                 Case "Label Portside"
                     Return True
