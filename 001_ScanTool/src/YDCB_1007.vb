@@ -49,7 +49,7 @@ Public Class YDCB_1007
                     Return True
                 Case "ACTIVATE INJECTOR 3 D00F"
                     Return True
-                Case "ACTIVATE INJECTOR 4 D020"
+                Case "ACTIVATE INJECTOR 4 D010"
                     Return True
                 Case "ACTIVATE FUEL PUMP D011"
                     Return True
