@@ -153,41 +153,44 @@ Public Class Form1
         Dim loops As Integer = 0
         Dim iteration As Long = 0
 
-        While True
-            sw.Start()
+        Try
+            While True
+                sw.Start()
 
-            Dim BytesOfFile(4095) As Byte
-            Dim count As Integer = res.GetResponseStream.Read(BytesOfFile, 0, 4096)
+                Dim BytesOfFile(4095) As Byte
+                Dim count As Integer = res.GetResponseStream.Read(BytesOfFile, 0, 4096)
 
-            iteration += count
-            Dim percent As Short
-            Try
-                percent = Math.Round(iteration * 100 / length)
-            Catch ex As Exception
-                percent = 0
-            End Try
+                iteration += count
+                Dim percent As Short
+                Try
+                    If length > 0 Then percent = Math.Round(iteration * 100 / length)
+                Catch ex As Exception
+                    percent = 0
+                End Try
 
-            Invoke(CType(changeSafe, ChangeTextsSafe), length, iteration, percent, speed)
+                Invoke(CType(changeSafe, ChangeTextsSafe), length, iteration, percent, speed)
 
-            If count = 0 Then
-                Exit While
-            Else
-                file.Write(BytesOfFile, 0, count)
+                If count = 0 Then
+                    Exit While
+                Else
+                    file.Write(BytesOfFile, 0, count)
 
-                sw.Stop()
+                    sw.Stop()
 
-                loops += 1
-                If loops >= 5 Then
-                    speed = 1024 * 20 / (sw.ElapsedMilliseconds / 1000)
-                    sw.Reset()
-                    loops = 0
-                    Me.Update()
+                    loops += 1
+                    If loops >= 5 Then
+                        speed = 1024 * 20 / (sw.ElapsedMilliseconds / 1000)
+                        sw.Reset()
+                        loops = 0
+                        Me.Update()
+                    End If
                 End If
-            End If
-        End While
-
-        res.GetResponseStream.Close()
-        file.Close()
+            End While
+        Finally
+            res.GetResponseStream.Close()
+            res.Close()
+            file.Close()
+        End Try
         clear_progress()
 
         Return True
@@ -263,6 +266,7 @@ Public Class Form1
                         delete_files(the_file)
                     End If
                 Loop
+                objReader.Close()
             Else
                 MsgBox("File Does Not Exist, could not find the manifest file")
             End If
@@ -280,6 +284,7 @@ Public Class Form1
                         download_files(the_file)
                     End If
                 Loop
+                objReader.Close()
             Else
                 MsgBox("File Does Not Exist could not find the manifest file")
             End If
@@ -354,6 +359,7 @@ Public Class Form1
                     System.IO.Directory.CreateDirectory("./" & line_results)
                 End If
             Loop
+            objReader.Close()
         Else
             MsgBox("Language.txt File Does Not Exist")
         End If
@@ -372,6 +378,7 @@ Public Class Form1
                 line_results = objReader.ReadLine()
                 download_single_language_file(line_results)
             Loop
+            objReader.Close()
         Else
             MsgBox("Language.txt File Does Not Exist")
         End If
@@ -416,6 +423,7 @@ Public Class Form1
                     End If
                 End If
             Loop
+            objReader.Close()
         Else
             MsgBox("Language.txt File Does Not Exist")
         End If
