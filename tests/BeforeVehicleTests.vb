@@ -155,7 +155,8 @@ Public Class BeforeVehicleTests
             Assert.Equal({"HTTP/1.0 200 OK updates-one.example/update/Beta/build.txt"}, run.Served())
             program.Kill()
             program.WaitForExit()
-            run.Start()
+            ' Any other argument is a normal start: no beta message holds the window back.
+            run.Start("EvdaRel.exe -debug")
             ProgramRun.WaitForWindow("EvdaRel Build:1000")
             Assert.False(File.Exists(Path.Combine(run.Folder, "config", "Mode.txt")))
             Assert.Equal("HTTP/1.0 200 OK updates-one.example/update/build.txt", run.Served().Last)

@@ -50,6 +50,18 @@ Public Class FaultsHistoryTests
                           End Sub)
     End Sub
 
+    ' A freeze frame that comes short leaves that fault without details, and the next one whole.
+    <Fact>
+    Public Sub A_freeze_frame_cut_short_does_not_spoil_the_next_one()
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("can500k-faults.scenario", beforeStart:=
+            Sub() ScanToolHost.EditScenario("FE E9 07 10 01 00 ->", "FE E9 07 10 01 00 -> 07 10 01 10 1D 61 E9 05 62 00" & vbLf & "FE E9 07 10 01 7F ->"))
+        ScanToolHost.OnUi(Sub()
+                              form.Main.SelectedTab = form.Faults
+                              Assert.Equal("P0562|Active|ECU|||||||||||Battery voltage too low", Describe(form, "ECU\Active\P0562"))
+                              Assert.Equal("P1B20|Active|ECU|1|22|0|6016|185°F|104°F|194°F|23.2 PSI|13.6 V|78 %|N/A", Describe(form, "ECU\Active\P1B20"))
+                          End Sub)
+    End Sub
+
     ' The E-TEC freeze frame (FEEA) is 40 bytes, with the engine minutes ahead of the count; an
     ' occurred E-TEC fault gets none. Metric units.
     <Fact>

@@ -154,6 +154,12 @@ Public Class ScanToolHost
         End If
     End Sub
 
+    ''' <summary>In the plugged-in scenario's copy (before the program starts) the text given becomes another.</summary>
+    Public Shared Sub EditScenario(ByVal text As String, ByVal replacement As String)
+        Dim copy As String = Environment.GetEnvironmentVariable("EVDAREL_DEVICE")
+        File.WriteAllText(copy, File.ReadAllText(copy).Replace(text, replacement))
+    End Sub
+
     ''' <summary>
     ''' Takes the vehicle away from the open interface, then puts the one of this scenario behind it
     ''' and waits until it is read as readType.

@@ -60,6 +60,13 @@ Public Class VehicleDetectionTests
                           End Sub)
     End Sub
 
+    ' Application code 04 is a dual-engine boat without rental hours.
+    <Fact>
+    Public Sub A_dual_engine_MPEM_shows_the_service_hours_of_both_engines()
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("dess.scenario", beforeStart:=Sub() ScanToolHost.EditScenario("mpem 249 = 05", "mpem 249 = 04"))
+        ScanToolHost.OnUi(Sub() Assert.Equal("Last service date (YYMMDD)=080512|Serviced by=DLR001|Portside service hours=25 Hours  0 Min|Starboard service hours=5 Hours  0 Min", Values(form.Settings)))
+    End Sub
+
     <Fact>
     Public Sub The_vehicle_tab_shows_the_ECM_and_cluster_reads()
         Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("etec.scenario")

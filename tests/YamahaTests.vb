@@ -1,8 +1,8 @@
 ' Yamaha vehicles from the brand choice on: detection, display, faults, history, live data, tests.
 Public Class YamahaTests
 
-    Private Shared Function StartPwc() As ScanTool.Form1
-        Dim form As ScanTool.Form1 = ScanToolHost.StartProgram("yamaha_pwc.scenario", "Btn_Yamaha")
+    Private Shared Function StartPwc(Optional ByVal config As String = "10 00") As ScanTool.Form1
+        Dim form As ScanTool.Form1 = ScanToolHost.StartProgram("yamaha_pwc.scenario", "Btn_Yamaha", Sub() ScanToolHost.EditScenario("D0 01 -> 10 00", "D0 01 -> " & config))
         ScanToolHost.WaitUntil(Function() form.TextBox_Yamha_Engine_Hours.Text = "123", "the Yamaha display")
         Return form
     End Function
@@ -83,16 +83,19 @@ Public Class YamahaTests
                           End Sub)
     End Sub
 
-    <Fact>
-    Public Sub Output_test_buttons_send_their_options_requests()
-        Dim form As ScanTool.Form1 = StartPwc()
+    ' Config 1007 names injector 4's test by the request of the other tables.
+    <Theory>
+    <InlineData("10 00", "D0 0B,D0 0C,D0 0D,D0 0E,D0 0F,D0 10,D0 11")>
+    <InlineData("10 07", "D0 0B,D0 0C,D0 19,D0 20,D0 0D,D0 0E,D0 0F,D0 10,D0 11")>
+    Public Sub Output_test_buttons_send_their_options_requests(ByVal config As String, ByVal requests As String)
+        Dim form As ScanTool.Form1 = StartPwc(config)
         ScanToolHost.OnUi(Sub()
                               form.Main.SelectedTab = form.Activate_Y
                               For Each b In form.Activate_Y.Controls.OfType(Of Button).Where(Function(x) x.Visible And Not x.Name.StartsWith("Btn_Drop"))
                                   b.PerformClick()
                               Next
                           End Sub)
-        For Each request In {"D0 0B", "D0 0C", "D0 0D", "D0 0E", "D0 0F", "D0 10", "D0 11"}
+        For Each request In requests.Split(","c)
             Assert.Equal(1, ScanToolHost.Sent(request))
         Next
     End Sub
