@@ -1,4 +1,4 @@
-' The DI and RFI module data read after the image (Form1.6.vb) and shown by BRP_Populate_Display,
+' The DI and RFI module data read after the image (Form1.DI_RFI.vb) and shown by BRP_Populate_Display,
 ' from the program's start behind the licence check.
 Public Class DiRfiTests
 

@@ -1,4 +1,4 @@
-' Sea-Doo / Ski-Doo live monitor (Form1.9.vb on Timer_Data_Proc), run from the program's start
+' Sea-Doo / Ski-Doo live monitor (Form1.BRP_Monitor.vb on Timer_Data_Proc), run from the program's start
 ' behind the licence check on the *-monitor scenarios, whose live values change between polls.
 Public Class MonitorTests
 

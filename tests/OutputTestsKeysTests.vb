@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 
 ' Output tests (EActivate, Activate_iBR, Activate_iS tabs) and keys (Keys tab) of Sea-Doo / Ski-Doo
-' vehicles (Form1.10.vb), from the program's start behind the licence check.
+' vehicles (Form1.Output_Tests_and_Keys.vb), from the program's start behind the licence check.
 Public Class OutputTestsKeysTests
 
     Private Shared Function Lines() As String()

@@ -1,4 +1,4 @@
-' The service report (Form1.13.vb): Report1 filled from what the program read from a vehicle with
+' The service report (Form1.Report.vb): Report1 filled from what the program read from a vehicle with
 ' faults and history, from the program's start behind the licence check (the preview is not opened).
 Public Class ReportTests
 

@@ -1,4 +1,4 @@
-' Sea-Doo / Ski-Doo vehicle detection and display (Form1.4.vb on Timer_MPEM_ECU_Detection), run from
+' Sea-Doo / Ski-Doo vehicle detection and display (Form1.BRP_Detection.vb on Timer_MPEM_ECU_Detection), run from
 ' the program's start behind the licence check on the vehicle scenarios of tests/scenarios.
 Public Class VehicleDetectionTests
 

@@ -1,4 +1,4 @@
-' Writing to the vehicle (Form1.12.vb): edits, resets and settings, then File > Write to Vehicle
+' Writing to the vehicle (Form1.Vehicle_Writes.vb): edits, resets and settings, then File > Write to Vehicle
 ' (write_data), run from the program's start behind the licence check; the stand-in's journal and
 ' MPEM image show what went out.
 Public Class WriteTests

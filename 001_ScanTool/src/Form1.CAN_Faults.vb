@@ -41,7 +41,7 @@ Partial Public Class Form1
         Return If(UnitofMeasure = "Metric", (raw - 60) & Chr(176) & "C", ((raw - 60) * 1.8 + 32) & Chr(176) & "F")
     End Function
 
-    ' A CAN vehicle (the Yamaha handler is in Form1.5.vb).
+    ' A CAN vehicle (the Yamaha handler is in Form1.Yamaha.vb).
     Private Sub BRP_Clear_Faults_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Clear_Faults.Click
         If Detection_Type <> "BRP" Or (mpem_type <> "250K" And mpem_type <> "500K") Then Return
         Trace.WriteLine("Clearing CAN faults")

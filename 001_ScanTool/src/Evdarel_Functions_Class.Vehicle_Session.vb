@@ -46,7 +46,7 @@ Partial Public Class Evdarel_Functions_Class
         End Try
     End Sub
 
-    ' Key k (0 to 7) is MPEM(7k+1) = type and MPEM(7k+2..7k+7) = key id (CAN_Functions_class.21.vb);
+    ' Key k (0 to 7) is MPEM(7k+1) = type and MPEM(7k+2..7k+7) = key id (CAN_Functions_class.ECM_Records_Keys_and_MinMax.vb);
     ' the rows are the eight of Init_Key_Grid.
     Sub Load_Keys()
         Dim key_type() As String = {"", "Normal", "Learning", "Rental"}
