@@ -43,25 +43,6 @@ Public Class MPEM_H4
                 Case "Label Starboard format"
                     Return True
 
-                Case "Label Portside"
-                    Return True
-                Case "Label Starboard format"
-                    Return True
-                Case "Label Starboard Hours"
-                    Return True
-                Case "Label Starboard Date"
-                    Return True
-                Case "MPEM Starboard Date"
-                    Return True
-                Case "MPEM Starboard Hours"
-                    Return True
-                Case "Button Reset Starboard"
-                    Return True
-                Case "Label Portside format"
-                    Return True
-                Case "Label Starboard format"
-                    Return True
-
                 ' Rental-hour controls stay hidden for this model, unlike MPEM_H5, which also
                 ' reports dual engines.
                 Case "Label_RentalHours"
