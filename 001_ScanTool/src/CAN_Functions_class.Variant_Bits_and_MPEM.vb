@@ -219,14 +219,7 @@ Partial Public Class CAN_Functions_class
         Form1.ToolStripStatusLabel2.Text = ml_string(542, "Loading MPEM Options")
         Form1.Update()
         ' Switch MPEM options to false
-        Form1.CAN_MPEM_Has_Speed = False
-        Form1.CAN_MPEM_Has_Lake_Temp = False
-        Form1.CAN_MPEM_Has_Exterior_Temp = False
-        Form1.CAN_MPEM_Has_VTS = False
-        Form1.CAN_MPEM_Has_Compass = False
-        Form1.CAN_MPEM_Has_Bilge_Pump = False
-        Form1.CAN_MPEM_Has_Depth_Sounder = False
-        Form1.CAN_MPEM_Has_SpareOutput = False
+        CAN_MPEM_Options_Clear()
 
         ' Start Reading valid Data
         Bad_Data_Flag = CBool(Packet_Req("FA09", 0))

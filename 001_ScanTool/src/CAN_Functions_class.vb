@@ -17,6 +17,7 @@ Partial Public Class CAN_Functions_class
         Form1.CAN_MPEM_Has_VTS = False
         Form1.CAN_MPEM_Has_Bilge_Pump = False
         Form1.CAN_MPEM_Has_Depth_Sounder = False
+        Form1.CAN_MPEM_Has_SpareOutput = False
 
     End Sub
     ''' <summary>

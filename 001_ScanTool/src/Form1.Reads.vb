@@ -181,7 +181,6 @@ Partial Public Class Form1
 
     Public Sub Load_CAN_MPEM_Opt()
         If Not (CAN_Detected_MPEM And mpem_type = "250K") Then Exit Sub
-        m2_Can.CAN_MPEM_Options_Clear()
         run_CAN_batch("Can_load_MPEM_Options")
         Dim names() As String = {"Speed", "Lake temperature", "Compass", "Exterior temperature", "VTS", "Bilge pump", "Depth sounder", "Spare output"}
         Dim has() As Boolean = {CAN_MPEM_Has_Speed, CAN_MPEM_Has_Lake_Temp, CAN_MPEM_Has_Compass, CAN_MPEM_Has_Exterior_Temp,
