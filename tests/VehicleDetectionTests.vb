@@ -67,11 +67,14 @@ Public Class VehicleDetectionTests
         ScanToolHost.OnUi(Sub() Assert.Equal("Last service date (YYMMDD)=080512|Serviced by=DLR001|Portside service hours=25 Hours  0 Min|Starboard service hours=5 Hours  0 Min", Values(form.Settings)))
     End Sub
 
-    <Fact>
-    Public Sub The_vehicle_tab_shows_the_ECM_and_cluster_reads()
-        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("etec.scenario")
+    ' An E-TEC engine number is shown digit by digit, a hex letter as it stands.
+    <Theory>
+    <InlineData("05 38 41 27", "5384127")>
+    <InlineData("0A 38 41 2F", "A38412F")>
+    Public Sub The_vehicle_tab_shows_the_ECM_and_cluster_reads(ByVal engineBytes As String, ByVal engineNumber As String)
+        Dim form As ScanTool.Form1 = ScanToolHost.StartVehicle("etec.scenario", beforeStart:=Sub() ScanToolHost.EditScenario("61 F6 05 38 41 27", "61 F6 " & engineBytes))
         ScanToolHost.OnUi(Sub()
-                              Assert.Equal({"2BPSCE9A2AV000123", "5384127", "NORTH TRAIL LODGE", "200911", "BX9A", "MXZ Renegade 600 HO E-TEC", "FF", "20", "0"},
+                              Assert.Equal({"2BPSCE9A2AV000123", engineNumber, "NORTH TRAIL LODGE", "200911", "BX9A", "MXZ Renegade 600 HO E-TEC", "FF", "20", "0"},
                                            {form.MPEM_Vin.Text, form.MPEM_Engine.Text, form.MPEM_Customer.Text, form.MPEM_Purchase_Date.Text, form.MPEM_Model.Text, form.MPEM_Model_Description.Text, form.MPEM_AppCode.Text, form.MPEM_TotalHours.Text, form.MPEM_TotalMin.Text})
                               Assert.Equal({"1 Hours  30 Min", "159 Miles", "407 Miles"}, {form.MPEM_TripHours.Text, form.MPEM_TripDist1.Text, form.MPEM_TripDist2.Text})
                           End Sub)

@@ -83,10 +83,12 @@ Public Class YamahaTests
                           End Sub)
     End Sub
 
-    ' Config 1007 names injector 4's test by the request of the other tables.
+    ' Config 1007 names injector 4's test by the request of the other tables; config 0005 is an
+    ' outboard with paired coils and injectors and an ISC valve.
     <Theory>
     <InlineData("10 00", "D0 0B,D0 0C,D0 0D,D0 0E,D0 0F,D0 10,D0 11")>
     <InlineData("10 07", "D0 0B,D0 0C,D0 19,D0 20,D0 0D,D0 0E,D0 0F,D0 10,D0 11")>
+    <InlineData("00 05", "D0 0B,D0 0C,D0 19,D0 0D,D0 0E,D0 0F,D0 11,D0 38")>
     Public Sub Output_test_buttons_send_their_options_requests(ByVal config As String, ByVal requests As String)
         Dim form As ScanTool.Form1 = StartPwc(config)
         ScanToolHost.OnUi(Sub()

@@ -377,10 +377,10 @@ Partial Public Class CAN_Functions_class
             byte4 = Evdarel_Hardware_Functions.MPI_Get(1, True)
 
 
-            Dim Arg1, Arg2 As Integer
-            Dim Brg1, Brg2 As Integer
-            Dim Crg1, Crg2 As Integer
-            Dim Drg1, Drg2 As Integer
+            Dim Arg1, Arg2 As String
+            Dim Brg1, Brg2 As String
+            Dim Crg1, Crg2 As String
+            Dim Drg1, Drg2 As String
 
 
             Arg1 = 0
@@ -395,8 +395,7 @@ Partial Public Class CAN_Functions_class
             ' A byte read as a single character gets a leading zero, so Mid position 1 is always
             ' the high digit and position 2 the low digit.
             If Len(byte1) = 1 Then byte1 = 0 & byte1
-            ' Each hex digit is converted to Integer, so a byte read as "A7" does not give two
-            ' decimal digits here.
+            ' Each hex digit is kept as its character, so a byte read as "A7" gives "A" and "7".
             Arg1 = Mid(byte1, 1, 1)
             Arg2 = Mid(byte1, 2, 1)
 

@@ -202,9 +202,8 @@ Public Class CAN_Monitor_class
             result = CAN_Functions.Packet_Req("FD11", 0)
             If result = False Then
                 Data_Raw = MPI_Get(1, True)
-                ' Val has no "&h" prefix here, so the text is read as decimal and stops at the
-                ' first non-digit. Example: "45" gives 4500.
-                Data_Conv_Raw = CInt(Val(Data_Raw) * 100)
+                ' The byte is read as hex, in hundreds of RPM. Example: "2D" gives 4500.
+                Data_Conv_Raw = CInt(Val("&h" & Data_Raw) * 100)
                 Form1.Data_RPM_Gauge = Data_Conv_Raw
             Else
                 Trace.WriteLine("Bad Data read")

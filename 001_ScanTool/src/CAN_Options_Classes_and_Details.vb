@@ -470,7 +470,7 @@ Public Class Yamaha_DCB_Options_Class
                 Dim veh As YDCB_0004 = New YDCB_0004()
                 Return (veh.Installed(instsel))
             Case "0005"
-                Dim veh As YDCB_1005 = New YDCB_1005()
+                Dim veh As YDCB_0005 = New YDCB_0005()
                 Return (veh.Installed(instsel))
             Case "1000"
                 Dim veh As YDCB_1000 = New YDCB_1000()
