@@ -75,8 +75,8 @@ Public Class BeforeVehicleTests
     <Fact>
     Public Sub Brand_choice_sets_the_detection_type_and_starts_the_vehicle_detection()
         Dim form As ScanTool.Form1 = ScanToolHost.StartProgram("interface.scenario", "Btn_Yamaha")
-        ScanToolHost.WaitUntil(Function() form.Detection_Type = "YAMAHA", "the brand choice")
-        ScanToolHost.OnUi(Sub() Assert.True(form.Timer_MPEM_ECU_Detection.Enabled))
+        ' The click sets the type before ShowDialog returns and the timer starts.
+        ScanToolHost.WaitUntil(Function() form.Detection_Type = "YAMAHA" AndAlso form.Timer_MPEM_ECU_Detection.Enabled, "the brand choice")
     End Sub
 
     <Fact>
