@@ -239,7 +239,7 @@ Partial Public Class Evdarel_Functions_Class
                     ' kPa / 6.895 gives PSI to one decimal. A whole result gets ".0" added, so 69
                     ' kPa shows "10.0 PSI".
                     Dim sValue As String = Math.Round((Val(Val(KPa.ToString) / 6.895)), 1).ToString
-                    If InStr(sValue, ".") = 0 And InStr(sValue, ",") = 0 Then
+                    If InStr(sValue, System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) = 0 Then
                         sValue = sValue & System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator & "0"
                     End If
                     Form1.DataGridView_History.Rows(array_counter).Cells(4).Value = (sValue & " PSI")
@@ -309,7 +309,7 @@ Partial Public Class Evdarel_Functions_Class
                     Form1.DataGridView_History.Rows(counter).Cells(4).Value = (Form1.ECM_History(i).ToString & " KPA")
                 Else
                     Dim sValue As String = Math.Round((Val(Val(Form1.ECM_History(i).ToString) / 6.895)), 1).ToString
-                    If InStr(sValue, ".") = 0 And InStr(sValue, ",") = 0 Then
+                    If InStr(sValue, System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator) = 0 Then
                         sValue = sValue & System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator & "0"
                     End If
                     Form1.DataGridView_History.Rows(counter).Cells(4).Value = (sValue & " PSI")
